@@ -1,0 +1,57 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents SerialPort1 As System.IO.Ports.SerialPort
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents ButtonSlewStop As System.Windows.Forms.Button
+    Friend WithEvents ButtonN As System.Windows.Forms.Button
+    Friend WithEvents ButtonW As System.Windows.Forms.Button
+    Friend WithEvents ButtonS As System.Windows.Forms.Button
+    Friend WithEvents ButtonE As System.Windows.Forms.Button
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents ButtonKeyboardDummy As System.Windows.Forms.Button
+    Friend WithEvents ProgramToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ExitToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CheckBoxSlewTime As System.Windows.Forms.CheckBox
+    Friend WithEvents NumericUpDownSlew As System.Windows.Forms.NumericUpDown
+    Friend WithEvents RadioButtonSideral As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButtonStop As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButtonSolar As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButtonLunar As System.Windows.Forms.RadioButton
+    Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
+    Friend WithEvents StatusLabel As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
+    Friend WithEvents TextBoxEWcount As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents TextBoxNScount As System.Windows.Forms.TextBox
+    Friend WithEvents SyncToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TextBox1 As System.Windows.Forms.TextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents TimerN As System.Windows.Forms.Timer
+    Friend WithEvents TimerS As System.Windows.Forms.Timer
+    Friend WithEvents TimerE As System.Windows.Forms.Timer
+    Friend WithEvents TimerW As System.Windows.Forms.Timer
+    Friend WithEvents TimerProgN As System.Windows.Forms.Timer
+    Friend WithEvents TimerProgS As System.Windows.Forms.Timer
+    Friend WithEvents TimerProgE As System.Windows.Forms.Timer
+    Friend WithEvents TimerProgW As System.Windows.Forms.Timer
+    Friend WithEvents TimerAltStopDeg As System.Windows.Forms.Timer
+    Friend WithEvents TimerO As System.Windows.Forms.Timer
+    Friend WithEvents TimerProgI As System.Windows.Forms.Timer
+    Friend WithEvents TimerProgO As System.Windows.Forms.Timer
+    Friend WithEvents TimerHomeI As System.Windows.Forms.Timer
+    Friend WithEvents TimerHomeO As System.Windows.Forms.Timer
+    Friend WithEvents LabelSlewRate600 As System.Windows.Forms.Label
+    Friend WithEvents LabelSlewRate64 As System.Windows.Forms.Label
+    Friend WithEvents LabelSlewRate12 As System.Windows.Forms.Label
+    Friend WithEvents LabelSlewRate10 As System.Windows.Forms.Label
+    Friend WithEvents LabelSlewRate50 As System.Windows.Forms.Label
+    Friend WithEvents LabelSlewRate25 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents LabelClearSlew As System.Windows.Forms.Label
+    Friend WithEvents ColorDialog1 As System.Windows.Forms.ColorDialog
+    Friend WithEvents CheckBoxFlipNS As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBoxFlipEW As System.Windows.Forms.CheckBox
+End Class
