@@ -17,28 +17,28 @@ Partial Public Class Form1
     ''' which any class in the assembly can use.
     ''' </summary>
     Private WithEvents ButtonSearch As System.Windows.Forms.Button
-    Private WithEvents DomeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DomeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Private WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
     Private WithEvents SlewRestore As System.Windows.Forms.Button
     Private WithEvents SlewSave As System.Windows.Forms.Button
     Private WithEvents ToolStripComboBoxCom As System.Windows.Forms.ToolStripComboBox
     Private WithEvents ToolStripMenuItem4 As System.Windows.Forms.ToolStripMenuItem
     Private WithEvents ScopePositionToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Private WithEvents ButtonConnect As System.Windows.Forms.Button
+    Friend WithEvents ButtonConnect As System.Windows.Forms.Button
     Private WithEvents ClearStatusLineToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Private WithEvents AutoDomeTrackStartup As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AutoDomeTrackStartup As System.Windows.Forms.ToolStripMenuItem
     Private WithEvents TimerAutoDomeTrack As System.Windows.Forms.Timer
     Private WithEvents ParkTelescopeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Private WithEvents Position3ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Private WithEvents Position1ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Private WithEvents Position2ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Private WithEvents TimerMeridianStopDeg As System.Windows.Forms.Timer
-    Private WithEvents TimerMeridianStopDur As System.Windows.Forms.Timer
+    Friend WithEvents TimerMeridianStopDeg As System.Windows.Forms.Timer
+    Friend WithEvents TimerMeridianStopDur As System.Windows.Forms.Timer
     Private WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
     Private WithEvents SaveRestoreRADECToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Private WithEvents GTOCP3TrackingRateButton As System.Windows.Forms.ToolStripMenuItem
     Private WithEvents TimerComNotFound As System.Windows.Forms.Timer
-    Private WithEvents Position4ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Position4ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Private WithEvents SerialPort2 As System.IO.Ports.SerialPort
     Private WithEvents TimerSerial2BufferCheck As System.Windows.Forms.Timer
     Private WithEvents ComboBoxCom2 As System.Windows.Forms.ComboBox
@@ -55,7 +55,7 @@ Partial Public Class Form1
     Private WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
     Private WithEvents AboutToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Private WithEvents DiagnosticsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Private WithEvents CheckBoxDT As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBoxDT As System.Windows.Forms.CheckBox
     Private WithEvents ShapeContainer2 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
     Private WithEvents LineShape2 As Microsoft.VisualBasic.PowerPacks.LineShape
     Private WithEvents LabelKey As System.Windows.Forms.Label
@@ -63,9 +63,9 @@ Partial Public Class Form1
     Private WithEvents ComboBoxFocuser As System.Windows.Forms.ComboBox
     Private WithEvents ToolStripComboBox1 As System.Windows.Forms.ToolStripComboBox
     Private WithEvents ButtonSetSlewRateContext As System.Windows.Forms.ToolStripMenuItem
-    Private WithEvents PictureBoxStopTimer As System.Windows.Forms.PictureBox
-    Private WithEvents TimerMeridianStopDurCnt As System.Windows.Forms.Timer
-    Private WithEvents LabelDurCnt As System.Windows.Forms.Label
+    Friend WithEvents PictureBoxStopTimer As System.Windows.Forms.PictureBox
+    Friend WithEvents TimerMeridianStopDurCnt As System.Windows.Forms.Timer
+    Friend WithEvents LabelDurCnt As System.Windows.Forms.Label
 
     Public Version As String = "21.3"
     Public Version_Date As String = "23-Jun-2026"

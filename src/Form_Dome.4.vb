@@ -502,7 +502,7 @@ Partial Public Class Form_Dome
             ' Whole seconds since the tick origin. Because both stamps are truncated, a 2 s
             ' timeout actually waits between about 2 and 3 seconds.
             StartTimeAGF = Int(Date.Now.Ticks / 10 ^ 7)
-            While Not Right(DomeResponse, 1) = vbCr
+            While Not Strings.Right(DomeResponse, 1) = vbCr
                 DomeResponse &= SerialPort2.ReadExisting
                 NowTimeAGF = Int(Date.Now.Ticks / 10 ^ 7)
                 If NowTimeAGF - StartTimeAGF > Timeout Then
@@ -529,7 +529,7 @@ Partial Public Class Form_Dome
             If Form1.AutoDomeTrackStartup.Checked Then Talker.Speak(msg)
         End Try
         If GetScopePos.RespGood Then
-            If Not Right(DomeResponse, 1) = vbCr Then
+            If Not Strings.Right(DomeResponse, 1) = vbCr Then
                 UpdateStatusLine("Invalid response from dome AGF '" & DomeResponse & "'", Color.DarkRed)
                 GetScopePos.RespGood = False
             Else
@@ -563,7 +563,7 @@ Partial Public Class Form_Dome
             Do
                 NumberOfBytesRead = networkStream.Read(DomeReadIn, 0, DomeReadIn.Length)
                 DomeResponse &= Encoding.ASCII.GetString(DomeReadIn, 0, NumberOfBytesRead)
-            Loop While Not Right(DomeResponse, "1") = vbCr    'Append response until the carriage return arrives
+            Loop While Not Strings.Right(DomeResponse, 1) = vbCr    'Append response until the carriage return arrives
             ' Removes every carriage return in the reply, not only the one at the end.
             DomeResponse = DomeResponse.Replace(vbCr, "")     ' Remove the end line carriage return
             LogDome("Resp < ", Color.DarkGreen, DomeResponse)
