@@ -38,7 +38,3 @@ End Class
 Public Class SplashScreen1
     Inherits Form
 End Class
-Partial Class Form_Dome
-    Private Sub InitializeComponent()
-    End Sub
-End Class
