@@ -33,12 +33,23 @@ Public Class Form_DOME_SENT_RESP_LOG
         RichTextBox2.Text = "" 'reset error log
     End Sub
 
+    ' Set while the new line is added, so the TextChanged it raises adds no other.
+    Private AddingNewLine As Boolean
+
     Private Sub RichTextBox1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RichTextBox1.TextChanged
         ' Skipped when the box is empty, so clearing the log adds no line break.
-        If RichTextBox1.Text.Length > 0 Then RichTextBox1.SelectedText = vbCrLf
+        If RichTextBox1.Text.Length > 0 And Not AddingNewLine Then
+            AddingNewLine = True
+            RichTextBox1.SelectedText = vbCrLf
+            AddingNewLine = False
+        End If
     End Sub
     Private Sub RichTextBox2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RichTextBox2.TextChanged
-        If RichTextBox2.Text.Length > 0 Then RichTextBox2.SelectedText = vbCrLf
+        If RichTextBox2.Text.Length > 0 And Not AddingNewLine Then
+            AddingNewLine = True
+            RichTextBox2.SelectedText = vbCrLf
+            AddingNewLine = False
+        End If
     End Sub
 
     Private Sub SaveToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveToolStripMenuItem.Click

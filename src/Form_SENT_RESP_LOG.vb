@@ -53,11 +53,16 @@ Public Class Form_SENT_RESP_LOG
     End Sub
 
 
+    ' Set while the new line is added, so the TextChanged it raises adds no other.
+    Private AddingNewLine As Boolean
+
     Private Sub RichTextBox1_TextChanged(sender As Object, e As EventArgs) Handles RichTextBox1.TextChanged
 
         'add newline when a new entry added so it aligns to left side of log
-        If RichTextBox1.Text.Length > 0 Then
+        If RichTextBox1.Text.Length > 0 And Not AddingNewLine Then
+            AddingNewLine = True
             RichTextBox1.SelectedText = vbCrLf
+            AddingNewLine = False
         End If
 
     End Sub
@@ -66,8 +71,10 @@ Public Class Form_SENT_RESP_LOG
     Private Sub RichTextBox2_TextChanged(sender As Object, e As EventArgs) Handles RichTextBox2.TextChanged
 
         'add newline when a new entry added so it aligns to left side of log
-        If RichTextBox2.Text.Length > 0 Then
+        If RichTextBox2.Text.Length > 0 And Not AddingNewLine Then
+            AddingNewLine = True
             RichTextBox2.SelectedText = vbCrLf
+            AddingNewLine = False
         End If
 
     End Sub
