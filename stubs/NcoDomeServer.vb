@@ -185,7 +185,8 @@ Public Class NcoDomeServer
     ' ---- UDP locate ----
 
     Private Sub ListenLocate(listenPort As Integer, answerPort As Integer)
-        Dim t As New Thread(Sub() LocateLoop(listenPort, answerPort))
+        Dim u As UdpClient = OpenLocate(listenPort)
+        Dim t As New Thread(Sub() LocateLoop(u, listenPort, answerPort))
         t.IsBackground = True
         t.Start()
     End Sub
@@ -201,8 +202,7 @@ Public Class NcoDomeServer
     ' When the answer goes to the port the request came in on (mask mode), the asker listens
     ' on that same port of this host right after sending, so this socket is closed at once and
     ' opened again once the asker has let the port go.
-    Private Sub LocateLoop(listenPort As Integer, answerPort As Integer)
-        Dim u As UdpClient = OpenLocate(listenPort)
+    Private Sub LocateLoop(u As UdpClient, listenPort As Integer, answerPort As Integer)
         Try
             Do
                 Dim from As New IPEndPoint(IPAddress.Any, 0)

@@ -35,6 +35,7 @@ Public Class StandInServer
             Loop
         Catch ex As SocketException         ' the listener was stopped
         Catch ex As ObjectDisposedException
+        Catch ex As InvalidOperationException   ' stopped before the first accept
         End Try
     End Sub
 
