@@ -1,5 +1,0 @@
-' Temporary shell so the build compiles; replaced by the real designer.
-Partial Class Form_Dome
-    Private Sub InitializeComponent()
-    End Sub
-End Class
