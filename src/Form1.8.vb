@@ -73,8 +73,9 @@ Partial Public Class Form1
 
         RAsRestore = SavedRA(1) & "h " & SavedRA(2) & "m " & SavedRA(3) & "." & SavedRA(4) & "s"
 
-        ' Only "1" means plus. Any other value, including empty, shows minus.
-        If SavedDEC(1) = "1" Then signs = "+" Else signs = "-"
+        ' "1" (restored from settings) or "True" (saved this session) means plus. Any other value,
+        ' including empty, shows minus.
+        If SavedDEC(1) = "1" Or SavedDEC(1) = "True" Then signs = "+" Else signs = "-"
 
         DEGsRestore = signs & SavedDEC(3) & "° " & SavedDEC(4) & "' " & SavedDEC(5) & Chr(34)
 

@@ -179,9 +179,10 @@ Public Class Form_SEARCH
             Form_RA_DEC.AP_RA = ":Sr " & AP_RA
             Form_RA_DEC.AP_DEC = ":Sd " & AP_DEC
             StatusMsg = ""
-            Midpoint = ""
+            HH = Form_RA_DEC.AP_RA
+            DD = Form_RA_DEC.AP_DEC
 
-            Form_RA_DEC.GotoRaDec()
+            Midpoint = Form_RA_DEC.GotoRaDec()
 
             If Midpoint = "0" Then
                 Form1.StatusLabel.Text = "Restore RA/DEC successful"
