@@ -34,7 +34,7 @@ Partial Class Form_FocusHelp
         Me.TextBox1.Multiline = True
         Me.TextBox1.Name = "TextBox1"
         Me.TextBox1.ReadOnly = True
-        Me.TextBox1.ScrollBars = System.Windows.Forms.ScrollBars.Both
+        Me.TextBox1.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
         Me.TextBox1.Size = New System.Drawing.Size(520, 330)
         Me.TextBox1.TabIndex = 0
         Me.TextBox1.TabStop = False

@@ -34,8 +34,8 @@ Partial Class Form_KeysHelp
         Me.TextBox1.Multiline = True
         Me.TextBox1.Name = "TextBox1"
         Me.TextBox1.ReadOnly = True
-        Me.TextBox1.ScrollBars = System.Windows.Forms.ScrollBars.Both
-        Me.TextBox1.Size = New System.Drawing.Size(520, 330)
+        Me.TextBox1.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
+        Me.TextBox1.Size = New System.Drawing.Size(325, 240)
         Me.TextBox1.TabIndex = 0
         Me.TextBox1.TabStop = False
         Me.TextBox1.WordWrap = False
@@ -44,7 +44,7 @@ Partial Class Form_KeysHelp
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(520, 330)
+        Me.ClientSize = New System.Drawing.Size(325, 240)
         Me.Controls.Add(Me.TextBox1)
         Me.DataBindings.Add(New System.Windows.Forms.Binding("ClientSize", My.MySettings.Default, "KeyHelpSize", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.DataBindings.Add(New System.Windows.Forms.Binding("Location", My.MySettings.Default, "KeyHelp", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))

@@ -17,40 +17,43 @@ Public Class Form_KeysHelp
         End If
 
         TextBox1.Text =
-            "Main window keys: click KB (or KB on the focus window) first;" & vbCrLf &
-            "the KB button is coloured while the keys are in control." & vbCrLf &
+            "Main window keys: click KB (or KB on the" & vbCrLf &
+            "focus window) first; KB is coloured while" & vbCrLf &
+            "the keys are in control." & vbCrLf &
             vbCrLf &
             "Mount" & vbCrLf &
-            "  Up arrow    or NumPad 5     North" & vbCrLf &
-            "  Down arrow  or NumPad 2     South" & vbCrLf &
-            "  Right arrow or NumPad 3     East" & vbCrLf &
-            "  Left arrow  or NumPad 1     West" & vbCrLf &
-            "  Timed Slew ticked: one timed move when the key is released;" & vbCrLf &
-            "  otherwise the mount moves while the key is held." & vbCrLf &
+            "  Up arrow    or NumPad 5   North" & vbCrLf &
+            "  Down arrow  or NumPad 2   South" & vbCrLf &
+            "  Right arrow or NumPad 3   East" & vbCrLf &
+            "  Left arrow  or NumPad 1   West" & vbCrLf &
+            "  Timed Slew ticked: one timed move when" & vbCrLf &
+            "  the key is released; otherwise the mount" & vbCrLf &
+            "  moves while the key is held." & vbCrLf &
             vbCrLf &
             "Focus (mount focus port)" & vbCrLf &
-            "  Page Up   or NumPad 4 or [  In" & vbCrLf &
-            "  Page Down or NumPad 6 or ]  Out" & vbCrLf &
-            "  Timed ticked on the focus window: one timed move on release;" & vbCrLf &
-            "  otherwise the focuser moves while the key is held." & vbCrLf &
+            "  Page Up   or NumPad 4 or [   In" & vbCrLf &
+            "  Page Down or NumPad 6 or ]   Out" & vbCrLf &
+            "  Timed ticked on the focus window: one" & vbCrLf &
+            "  timed move on release; otherwise the" & vbCrLf &
+            "  focuser moves while the key is held." & vbCrLf &
             vbCrLf &
             "Rates" & vbCrLf &
-            "  7 or NumPad 7               1x" & vbCrLf &
-            "  8 or NumPad 8               12x" & vbCrLf &
-            "  9 or NumPad 9               64x" & vbCrLf &
-            "  0 or NumPad +               variable centering rate (CP3)" & vbCrLf &
+            "  7 or NumPad 7    1x" & vbCrLf &
+            "  8 or NumPad 8    12x" & vbCrLf &
+            "  9 or NumPad 9    64x" & vbCrLf &
+            "  0 or NumPad +    variable rate (CP3)" & vbCrLf &
             vbCrLf &
             "Counters" & vbCrLf &
-            "  NumPad 0                    zero N/S, E/W and focus counters" & vbCrLf &
+            "  NumPad 0         zero N/S, E/W and focus" & vbCrLf &
             vbCrLf &
             "RA/Dec positions" & vbCrLf &
-            "  1 or Delete                 save current RA/Dec as #1" & vbCrLf &
-            "  2 or NumPad /               save current RA/Dec as #2" & vbCrLf &
-            "  3 or NumPad *               goto #1" & vbCrLf &
-            "  4 or NumPad -               goto #2" & vbCrLf &
+            "  1 or Delete      save current RA/Dec #1" & vbCrLf &
+            "  2 or NumPad /    save current RA/Dec #2" & vbCrLf &
+            "  3 or NumPad *    goto #1" & vbCrLf &
+            "  4 or NumPad -    goto #2" & vbCrLf &
             vbCrLf &
-            "Any other key stops a timed move or timed focus." & vbCrLf &
-            "Keys are ignored while Alt is held down."
+            "Any other key stops a timed move or timed" & vbCrLf &
+            "focus. Keys are ignored while Alt is held."
         TextBox1.Select(0, 0)
     End Sub
 

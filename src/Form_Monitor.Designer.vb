@@ -55,7 +55,6 @@ Partial Class Form_Monitor
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.BackColor = System.Drawing.Color.Black
         Me.ClientSize = New System.Drawing.Size(720, 44)
         Me.Controls.Add(Me.TextPos)
         Me.Controls.Add(Me.ButtonUpdate)

@@ -130,32 +130,32 @@ Partial Class Form_RA_DEC
         'RAh
         '
         Me.RAh.Font = New System.Drawing.Font("Verdana", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.RAh.Location = New System.Drawing.Point(10, 25)
+        Me.RAh.Location = New System.Drawing.Point(8, 25)
         Me.RAh.Maximum = New Decimal(New Integer() {23, 0, 0, 0})
         Me.RAh.Name = "RAh"
-        Me.RAh.Size = New System.Drawing.Size(50, 27)
+        Me.RAh.Size = New System.Drawing.Size(44, 27)
         Me.RAh.TabIndex = 1
-        Me.RAh.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.RAh.TextAlign = System.Windows.Forms.HorizontalAlignment.Left
         '
         'RAm
         '
         Me.RAm.Font = New System.Drawing.Font("Verdana", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.RAm.Location = New System.Drawing.Point(66, 25)
+        Me.RAm.Location = New System.Drawing.Point(68, 25)
         Me.RAm.Maximum = New Decimal(New Integer() {59, 0, 0, 0})
         Me.RAm.Name = "RAm"
-        Me.RAm.Size = New System.Drawing.Size(50, 27)
+        Me.RAm.Size = New System.Drawing.Size(44, 27)
         Me.RAm.TabIndex = 2
-        Me.RAm.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.RAm.TextAlign = System.Windows.Forms.HorizontalAlignment.Left
         '
         'RAs
         '
         Me.RAs.Font = New System.Drawing.Font("Verdana", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.RAs.Location = New System.Drawing.Point(122, 25)
+        Me.RAs.Location = New System.Drawing.Point(130, 25)
         Me.RAs.Maximum = New Decimal(New Integer() {59, 0, 0, 0})
         Me.RAs.Name = "RAs"
-        Me.RAs.Size = New System.Drawing.Size(50, 27)
+        Me.RAs.Size = New System.Drawing.Size(44, 27)
         Me.RAs.TabIndex = 3
-        Me.RAs.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.RAs.TextAlign = System.Windows.Forms.HorizontalAlignment.Left
         '
         'RAss
         '
@@ -163,15 +163,15 @@ Partial Class Form_RA_DEC
         Me.RAss.Location = New System.Drawing.Point(186, 25)
         Me.RAss.Maximum = New Decimal(New Integer() {9, 0, 0, 0})
         Me.RAss.Name = "RAss"
-        Me.RAss.Size = New System.Drawing.Size(40, 27)
+        Me.RAss.Size = New System.Drawing.Size(36, 27)
         Me.RAss.TabIndex = 4
-        Me.RAss.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.RAss.TextAlign = System.Windows.Forms.HorizontalAlignment.Left
         '
         'Label1
         '
         Me.Label1.AutoSize = True
         Me.Label1.Font = New System.Drawing.Font("Verdana", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label1.Location = New System.Drawing.Point(28, 8)
+        Me.Label1.Location = New System.Drawing.Point(52, 30)
         Me.Label1.Name = "Label1"
         Me.Label1.Size = New System.Drawing.Size(15, 16)
         Me.Label1.TabIndex = 10
@@ -181,7 +181,7 @@ Partial Class Form_RA_DEC
         '
         Me.Label2.AutoSize = True
         Me.Label2.Font = New System.Drawing.Font("Verdana", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label2.Location = New System.Drawing.Point(84, 8)
+        Me.Label2.Location = New System.Drawing.Point(112, 30)
         Me.Label2.Name = "Label2"
         Me.Label2.Size = New System.Drawing.Size(15, 16)
         Me.Label2.TabIndex = 11
@@ -191,7 +191,7 @@ Partial Class Form_RA_DEC
         '
         Me.Label3.AutoSize = True
         Me.Label3.Font = New System.Drawing.Font("Verdana", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label3.Location = New System.Drawing.Point(140, 8)
+        Me.Label3.Location = New System.Drawing.Point(222, 30)
         Me.Label3.Name = "Label3"
         Me.Label3.Size = New System.Drawing.Size(15, 16)
         Me.Label3.TabIndex = 12
@@ -201,7 +201,7 @@ Partial Class Form_RA_DEC
         '
         Me.Label4.AutoSize = True
         Me.Label4.Font = New System.Drawing.Font("Verdana", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label4.Location = New System.Drawing.Point(172, 32)
+        Me.Label4.Location = New System.Drawing.Point(174, 30)
         Me.Label4.Name = "Label4"
         Me.Label4.Size = New System.Drawing.Size(15, 16)
         Me.Label4.TabIndex = 13
@@ -234,7 +234,7 @@ Partial Class Form_RA_DEC
         Me.DECd.Name = "DECd"
         Me.DECd.Size = New System.Drawing.Size(50, 27)
         Me.DECd.TabIndex = 7
-        Me.DECd.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.DECd.TextAlign = System.Windows.Forms.HorizontalAlignment.Left
         '
         'DECm
         '
@@ -244,7 +244,7 @@ Partial Class Form_RA_DEC
         Me.DECm.Name = "DECm"
         Me.DECm.Size = New System.Drawing.Size(50, 27)
         Me.DECm.TabIndex = 8
-        Me.DECm.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.DECm.TextAlign = System.Windows.Forms.HorizontalAlignment.Left
         '
         'DECs
         '
@@ -254,7 +254,7 @@ Partial Class Form_RA_DEC
         Me.DECs.Name = "DECs"
         Me.DECs.Size = New System.Drawing.Size(50, 27)
         Me.DECs.TabIndex = 9
-        Me.DECs.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.DECs.TextAlign = System.Windows.Forms.HorizontalAlignment.Left
         '
         'Label6
         '

@@ -87,7 +87,7 @@ Partial Class Form_TrackingRate
         Me.NumericUpDownRA.Name = "NumericUpDownRA"
         Me.NumericUpDownRA.Size = New System.Drawing.Size(110, 23)
         Me.NumericUpDownRA.TabIndex = 1
-        Me.NumericUpDownRA.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.NumericUpDownRA.TextAlign = System.Windows.Forms.HorizontalAlignment.Left
         '
         'NumericUpDownRAinc
         '
@@ -98,7 +98,7 @@ Partial Class Form_TrackingRate
         Me.NumericUpDownRAinc.Name = "NumericUpDownRAinc"
         Me.NumericUpDownRAinc.Size = New System.Drawing.Size(100, 23)
         Me.NumericUpDownRAinc.TabIndex = 2
-        Me.NumericUpDownRAinc.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.NumericUpDownRAinc.TextAlign = System.Windows.Forms.HorizontalAlignment.Left
         '
         'GroupBox2
         '
@@ -143,7 +143,7 @@ Partial Class Form_TrackingRate
         Me.NumericUpDownDEC.Name = "NumericUpDownDEC"
         Me.NumericUpDownDEC.Size = New System.Drawing.Size(110, 23)
         Me.NumericUpDownDEC.TabIndex = 4
-        Me.NumericUpDownDEC.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.NumericUpDownDEC.TextAlign = System.Windows.Forms.HorizontalAlignment.Left
         '
         'NumericUpDownDECinc
         '
@@ -154,7 +154,7 @@ Partial Class Form_TrackingRate
         Me.NumericUpDownDECinc.Name = "NumericUpDownDECinc"
         Me.NumericUpDownDECinc.Size = New System.Drawing.Size(100, 23)
         Me.NumericUpDownDECinc.TabIndex = 5
-        Me.NumericUpDownDECinc.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.NumericUpDownDECinc.TextAlign = System.Windows.Forms.HorizontalAlignment.Left
         '
         'ButtonSet
         '
