@@ -1,5 +1,5 @@
 ' Stand-ins for the devices PrinoLia drives: started by the README's start command.
-' Arguments name what to start (default: all): "mount".
+' Arguments name what to start (default: all): "mount", "domes", "powerbox", "focusers".
 Module Program
     Sub Main(args As String())
         Dim all As Boolean = args.Length = 0
@@ -12,7 +12,15 @@ Module Program
             End Try
         End If
 
-        ' Other device stand-ins start here, each as XxxServer.Start(address, port).
+        If all Or args.Contains("domes") Then
+            NcoDomeServer.Start("127.0.0.2", 7777)
+            AgfDomeServer.Start("127.0.0.3", 7777)
+        End If
+        If all Or args.Contains("powerbox") Then PowerBoxServer.Start("127.0.0.1", 30704)
+        If all Or args.Contains("focusers") Then
+            AgfFocuserServer.Start("127.0.0.1", 7801)
+            MoonLiteServer.Start("127.0.0.1", 7802)
+        End If
 
         Threading.Thread.Sleep(Threading.Timeout.Infinite)
     End Sub
