@@ -12,6 +12,10 @@ Friend Module App
     Private UiThread As Thread
     Private Main As PrinoLia.Form1
 
+    ''' <summary>Loopback prefix of the stand-ins (PRINOLIA_TEST_NET, default 127.0.0): mount,
+    ''' power box and focusers .1, NCO dome .2, AGF dome .3.</summary>
+    ReadOnly Net As String = If(Environment.GetEnvironmentVariable("PRINOLIA_TEST_NET"), "127.0.0")
+
     ReadOnly Property Form1 As PrinoLia.Form1
         Get
             Start()
@@ -21,17 +25,21 @@ Friend Module App
 
     Private Sub Start()
         If UiThread IsNot Nothing Then Return
-        MountServer.Start("127.0.0.1", 7777)
-        NcoDomeServer.Start("127.0.0.2", 7777)
-        AgfDomeServer.Start("127.0.0.3", 7777)
-        PowerBoxServer.Start("127.0.0.1", 30704)
+        ' Serial links (see Link) are made in a folder of their own, the program's working folder.
+        Environment.CurrentDirectory = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "prinolia-" & Process.GetCurrentProcess().Id)).FullName
+        MountServer.Start(Net & ".1", 7777)
+        NcoDomeServer.Start(Net & ".2", 7777)
+        AgfDomeServer.Start(Net & ".3", 7777)
+        PowerBoxServer.Start(Net & ".1", 30704)
+        AgfFocuserServer.Start(Net & ".1", 7801)
+        MoonLiteServer.Start(Net & ".1", 7802)
         With PrinoLia.My.Settings
             .ComPort = "Network"
-            .APipAddress = "127.0.0.1"
+            .APipAddress = Net & ".1"
             .APipPort = 7777
-            .DomeIP = "127.0.0.2"
-            .AGFipAddress = "127.0.0.3"
-            .XportIP = "127.0.0.1"
+            .DomeIP = Net & ".2"
+            .AGFipAddress = Net & ".3"
+            .XportIP = Net & ".1"
             .XportPort = 30704
             .DomesFile = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "VelreFen Domes.txt")
             .NeedUpgrade = False
@@ -46,6 +54,20 @@ Friend Module App
         UiThread.IsBackground = True
         UiThread.Start()
         Assert.True(shown.Wait(60000), "Form1 did not show")
+    End Sub
+
+    ''' <summary>
+    ''' Links a COM port name in the program's working folder to a stand-in's TCP port, as
+    ''' stubs/start.sh does (socat; tests/run.sh preloads the pty shim).
+    ''' </summary>
+    Sub Link(portName As String, host As String, port As Integer)
+        Dim name = IO.Path.Combine(Environment.CurrentDirectory, portName)
+        If IO.File.Exists(name) Then Return
+        Process.Start("socat", "pty,link=" & name & ",raw,echo=0 tcp:" & host & ":" & port)
+        Dim until = Date.Now.AddSeconds(5)
+        While Not IO.File.Exists(name) And Date.Now < until
+            Thread.Sleep(50)
+        End While
     End Sub
 
     ''' <summary>Runs an action on the UI thread; a modal box or hang fails the test after 30 s.</summary>

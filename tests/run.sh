@@ -1,0 +1,9 @@
+#!/bin/bash
+# Runs the tests as CI does: the pty shim for serial links, MONO_IOMAP for the code's backslash
+# paths, and a fresh settings folder for each run.
+cd "$(dirname "$0")/.." || exit 1
+dotnet build PrinoLia.slnx -v q || exit 1
+gcc -shared -fPIC -o tests/bin/ptyshim.so stubs/ptyshim.c -ldl || exit 1
+export LD_PRELOAD=$PWD/tests/bin/ptyshim.so MONO_IOMAP=all XDG_DATA_HOME=$(mktemp -d)
+export PATH=$PWD/stubs/hosts:$PATH
+dotnet test PrinoLia.slnx --no-build "$@"
