@@ -57,4 +57,4 @@ set_setting AGFipAddress 127.0.0.3
 set_setting XportIP 127.0.0.1
 set_setting XportPort 30704
 
-PATH=$ROOT/stubs/hosts:$PATH MONO_IOMAP=all LD_PRELOAD=$BIN/ptyshim.so PTYSHIM_LINES=$BIN/COM10.lines mono PrinoLia.exe
+PATH=$ROOT/stubs/hosts:$PATH ALSA_CONFIG_PATH=$ROOT/stubs/asound.conf MONO_IOMAP=all LD_PRELOAD=$BIN/ptyshim.so PTYSHIM_LINES=$BIN/COM10.lines mono PrinoLia.exe

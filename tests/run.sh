@@ -5,5 +5,5 @@ cd "$(dirname "$0")/.." || exit 1
 dotnet build PrinoLia.slnx -v q || exit 1
 gcc -shared -fPIC -o tests/bin/ptyshim.so stubs/ptyshim.c -ldl || exit 1
 export LD_PRELOAD=$PWD/tests/bin/ptyshim.so MONO_IOMAP=all XDG_DATA_HOME=$(mktemp -d)
-export PATH=$PWD/stubs/hosts:$PATH
+export PATH=$PWD/stubs/hosts:$PATH ALSA_CONFIG_PATH=$PWD/stubs/asound.conf
 dotnet test PrinoLia.slnx --no-build "$@"
