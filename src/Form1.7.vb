@@ -22,7 +22,7 @@ Partial Public Class Form1
             Exit Sub
         End If
 
-        ' GetTheResponse appends to Resp, so Resp must be cleared before every command. Otherwise
+        ' The GOS read appends to Resp, so Resp must be cleared before every command. Otherwise
         ' an earlier reply would prefix the new one.
         Resp = ""
         ' This is the default for every case that does not set Cmd. A command string that matches
@@ -463,6 +463,7 @@ Partial Public Class Form1
         ' CP4ip replies end in a line feed instead of "#". The wrong terminator would keep this
         ' loop reading.
         If CP4ip = True Then EndOfMsgChr = vbLf ' this is for the M22 using Ethernet mod. I changed the firmware to use LF in place of #.
+        Resp = ""
         Do
             ' Read blocks until data arrives. Bytes are appended until the reply ends in the
             ' terminator, so a reply split across packets is joined.
