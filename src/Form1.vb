@@ -93,9 +93,9 @@ Partial Public Class Form1
     Public APipPurgeTimeout As Integer
     ''' <summary>
     ''' Visual Basic array declarations give the upper index, not the length, so this buffer holds
-    ''' 51 bytes, indices 0 to 50. More than 51 bytes cannot be stored without resizing it.
+    ''' 256 bytes: one Read takes a whole reply, such as the 66 characters of :SC.
     ''' </summary>
-    Public MountRec(50) As Byte
+    Public MountRec(255) As Byte
     Public NumBytesRead As Integer = 0
     Public XPORTipAddress As String
     Public XPORTipPort As String
