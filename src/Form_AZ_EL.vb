@@ -84,7 +84,6 @@ Public Class Form_AZ_EL
 
             If AP_AZ = "" Then
                 ToolStripStatusLabel.Text = "No response"
-                Form_Dome.TrackBarScope.Value = ToolStripStatusLabel.Text
                 Exit Sub
             End If
 
