@@ -173,7 +173,8 @@ Public Class Form_Meridian
                     Do
                         Form1.NumBytesRead = Form1.networkStream.Read(Form1.MountRec, 0, Form1.MountRec.Length)
                         GetScopePos.Resp += Encoding.ASCII.GetString(Form1.MountRec, 0, Form1.NumBytesRead)
-                    Loop Until Strings.Right(GetScopePos.Resp, 2) = "1"
+                    Loop Until Strings.Right(GetScopePos.Resp, 1) = If(Form1.CP4ip, vbLf, "1")
+                    GetScopePos.Resp = GetScopePos.Resp.Replace(vbLf, "") 'CP4ip: "1" LF
 
                     Form1.LogScope("Resp > ", Color.DarkGreen, GetScopePos.Resp)
                     Form1.Rsp = GetScopePos.Resp

@@ -359,13 +359,14 @@ Module GetScopePos
                             Resp = RespTemp
                         Else 'UP Astrophysics
 
-                            ' Ends only when a single Read returns exactly RespLen bytes. The
-                            ' total length of Resp is not checked, so a reply split across reads
-                            ' keeps the loop reading.
+                            ' Ends only when a single Read returns exactly RespLen bytes, one more on
+                            ' CP4ip (the line feed, dropped after). The total length of Resp is not
+                            ' checked, so a reply split across reads keeps the loop reading.
                             Do
                                 Form1.NumBytesRead = Form1.networkStream.Read(Form1.MountRec, 0, Form1.MountRec.Length)
                                 Resp &= System.Text.Encoding.ASCII.GetString(Form1.MountRec, 0, Form1.NumBytesRead)
-                            Loop While (Form1.NumBytesRead <> RespLen)
+                            Loop While (Form1.NumBytesRead <> RespLen + If(Form1.CP4ip, 1, 0))
+                            Resp = Resp.Replace(vbLf, "")
 
                             If Form_ControlP.CheckBoxDebugLogging.Checked Then 'read
                                 Form1.LogScope("Debug TCP [" & RespLen & "] < (", Color.SaddleBrown, Resp.Length & ") " & Resp)
