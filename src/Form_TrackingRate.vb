@@ -51,8 +51,9 @@ Public Class Form_TrackingRate
             Exit Sub
         End If
 
-        ' The mount does not answer these, so no reply is read. Example: ":RR+000.50000#".
-        SendReceiveAP(":RR" & Form1.RArate & "#", "RA rate", False, 0)
+        ' The mount answers :RR with text ending in "#" (as the COM port 2 bridge reads it) and
+        ' :RD not at all. Example: ":RR+000.50000#".
+        SendReceiveAP(":RR" & Form1.RArate & "#", "RA rate", True, 0)
         SendReceiveAP(":RD" & Form1.DECrate & "#", "DEC rate", False, 0)
         ToolStripStatusLabel.Text = "Rates sent"
         Form1.UpdateStatusLine("Tracking rate set  RA " & Form1.RArate & "  DEC " & Form1.DECrate, Color.Black)

@@ -40,6 +40,11 @@ Public Class MountModel
     ''' <summary>Mount clock minus PC clock.</summary>
     Public Property ClockOffset As TimeSpan
     Public Property FocusFast As Boolean = True
+    ''' <summary>Hours added to local time to give UTC (:SG, :GG).</summary>
+    Public Property UtcOffset As Double
+    ''' <summary>Backlash settings as sent (:Br RA, :Bd Dec).</summary>
+    Public Property BacklashRa As Double
+    Public Property BacklashDec As Double
 
     Public Sub New()
         ' Starts one hour east of the meridian at Dec +30.

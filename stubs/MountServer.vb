@@ -79,6 +79,7 @@ Public Class MountServer
             Case ":GC#" : Return m.LocalTime().ToString("MM/dd/yy", CultureInfo.InvariantCulture) & "#"
             Case ":GM#" : Return If(m.MeridianDelay < 0, "-", "") & Hms(Math.Abs(m.MeridianDelay)) & "#"
             Case ":pS#" : Return If(m.PierWest, "West#", "East#")
+            Case ":GG#" : Return m.UtcOffset.ToString("+00.0;-00.0", CultureInfo.InvariantCulture) & "#"
             Case ":V#" : Return If(Cp4, "VCP4-P02-01#", "V2#")
             Case ":GOS#" : Return StatusWord()
             Case ":ICp#" : Return localIp & "#"
@@ -120,7 +121,9 @@ Public Class MountServer
         Select Case Left(cmd, 3)
             Case ":Rc" : m.CentreRate = Val(arg) : m.UseGuideRate = False
             Case ":Rs" : m.SlewRate = Val(arg)
-            Case ":RR" : m.CustomRaRate = Val(arg)
+            Case ":RR" 'answered (the COM port 2 bridge reads a "#" reply), unlike :RD
+                m.CustomRaRate = Val(arg)
+                Return m.CustomRaRate.ToString("+000.00000;-000.00000", CultureInfo.InvariantCulture) & "#"
             Case ":RD" : m.CustomDecRate = Val(arg)
             Case ":Sr" : m.TargetRa = Sexa(arg) : GotoAltAz = False : Return "1"
             Case ":Sd" : m.TargetDec = Sexa(arg) : GotoAltAz = False : Return "1"
@@ -129,6 +132,11 @@ Public Class MountServer
             Case ":St" : m.Latitude = Sexa(arg) : Return "1"
             Case ":Sg" : m.Longitude = -Sexa(arg) : Return "1"
             Case ":SM" : m.MeridianDelay = Sexa(arg) : Return "1"
+            Case ":SG" 'answered with the offset now held, as :GG gives it (the bridge reads up to "#")
+                m.UtcOffset = Val(arg)
+                Return m.UtcOffset.ToString("+00.0;-00.0", CultureInfo.InvariantCulture) & "#"
+            Case ":Br" : m.BacklashRa = Val(arg) : Return "1"
+            Case ":Bd" : m.BacklashDec = Val(arg) : Return "1"
             Case ":SL"
                 m.SetLocal(m.LocalTime().Date + TimeSpan.FromHours(Sexa(arg)))
                 Return "1"
