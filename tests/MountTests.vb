@@ -475,6 +475,16 @@ Public Class MountTests
                 Assert.Equal("Timeout 3 sec. getting test", Status)
                 ' The link still works afterwards.
                 Assert.Equal("V2#", Send(":V#", True, 0))
+                ' Custom rates: :RR is answered, :RD is not; neither leaves bytes for the next read.
+                Ctl(Of ToolStripMenuItem)(App.Form1, "GTOCP3TrackingRateButton").PerformClick()
+                Forms.Form_TrackingRate.NumericUpDownRA.Value = 0.5D
+                Forms.Form_TrackingRate.ButtonSet.PerformClick()
+                Assert.Equal("+000.50000#", App.Form1.Rsp)
+                Assert.Matches("^\d\d:\d\d:\d\d\.\d#$", Send(":GR#", True, 0))
+                Assert.Equal(0.5, Model.CustomRaRate)
+                Forms.Form_TrackingRate.NumericUpDownRA.Value = 0
+                Forms.Form_TrackingRate.ButtonSet.PerformClick()
+                Forms.Form_TrackingRate.Hide()
             End Sub)
     End Sub
 
