@@ -28,7 +28,16 @@ Public Class MountModel
     ''' <summary>Custom rates (:RR, :RD) in arcseconds per second, added to RA and Dec.</summary>
     Public Property CustomRaRate As Double
     Public Property CustomDecRate As Double
-    Public Property Slewing As Boolean
+    ''' <summary>A slew ends as the mount moves, so this is read from the state brought up to now.</summary>
+    Public ReadOnly Property Slewing As Boolean
+        Get
+            SyncLock Me
+                Update()
+                Return SlewOn
+            End SyncLock
+        End Get
+    End Property
+    Private SlewOn As Boolean
     ''' <summary>Slew speed in multiples of the sidereal rate (:RS, :Rs).</summary>
     Public Property SlewRate As Double = 1200
     ''' <summary>Rates in multiples of sidereal for :Mn :Ms :Me :Mw; the last :RG or :RC/:Rc chosen is used.</summary>
@@ -129,13 +138,13 @@ Public Class MountModel
         End Select
         RaDeg += (SiderealDegSec - trackDegSec + CustomRaRate / 3600 + AxisRa) * dt
         DecDeg += (CustomDecRate / 3600 + AxisDec) * dt
-        If Slewing Then
+        If SlewOn Then
             Dim stepDeg As Double = SlewRate * SiderealDegSec * dt
             Dim dRa As Double = Wrap180(SlewRaDeg - RaDeg)
             Dim dDec As Double = SlewDecDeg - DecDeg
             RaDeg += Math.Sign(dRa) * Math.Min(Math.Abs(dRa), stepDeg)
             DecDeg += Math.Sign(dDec) * Math.Min(Math.Abs(dDec), stepDeg)
-            If Math.Abs(dRa) <= stepDeg And Math.Abs(dDec) <= stepDeg Then Slewing = False
+            If Math.Abs(dRa) <= stepDeg And Math.Abs(dDec) <= stepDeg Then SlewOn = False
         End If
         DecDeg = Math.Max(-90, Math.Min(90, DecDeg))
         RaDeg = Norm360(RaDeg)
@@ -225,7 +234,7 @@ Public Class MountModel
             Update()
             SlewRaDeg = Norm360(TargetRa * 15)
             SlewDecDeg = TargetDec
-            Slewing = True
+            SlewOn = True
         End SyncLock
     End Sub
 
@@ -241,7 +250,7 @@ Public Class MountModel
     Public Sub AbortSlew()
         SyncLock Me
             Update()
-            Slewing = False
+            SlewOn = False
         End SyncLock
     End Sub
 
@@ -249,7 +258,7 @@ Public Class MountModel
     Public Sub StopAll()
         SyncLock Me
             Update()
-            Slewing = False
+            SlewOn = False
             AxisRa = 0
             AxisDec = 0
         End SyncLock
