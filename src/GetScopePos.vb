@@ -63,7 +63,7 @@ Module GetScopePos
                         ' on every link. Example: 5.5 h gives "05:30:00.0#".
                         Resp = (Format((TimeSpanHH.Hours), "00:") &
                                 Format((TimeSpanHH.Minutes), "00:") & Format((TimeSpanHH.Seconds), "00") &
-                                "." & Left(TimeSpanHH.Milliseconds, 1) & "#")
+                                "." & Left(Format(TimeSpanHH.Milliseconds, "000"), 1) & "#")
 
                     Case ":GD#" ' Get telescope Declination
                         Dim Declination As Double = Form1.driver.Declination
@@ -105,7 +105,7 @@ Module GetScopePos
                         TimeSpanST = TimeSpan.FromHours(ST)
                         Resp = (Format((TimeSpanST.Hours), "00:") &
                                 Format((TimeSpanST.Minutes), "00:") & Format((TimeSpanST.Seconds), "00") &
-                                "." & Left(TimeSpanST.Milliseconds, 1) & "#")
+                                "." & Left(Format(TimeSpanST.Milliseconds, "000"), 1) & "#")
 
                     Case ":pS#" ' At time of page turn, which side of mount
                         Dim Side As Integer 'enumerated value of mount side

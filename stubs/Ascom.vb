@@ -85,12 +85,17 @@ Namespace ASCOM.Astrometry.Transform
 End Namespace
 
 Namespace ASCOM.DriverAccess
-    ''' <summary>A simulated German equatorial mount: the process's MountModel.</summary>
+    ''' <summary>
+    ''' A simulated German equatorial mount: the process's MountModel. The id
+    ''' "ASCOM.Simulator.TelescopeRaDec" stands for a driver that slews only to RA/Dec.
+    ''' </summary>
     Public Class Telescope
         Implements IDisposable
         Private ReadOnly M As MountModel = MountModel.Instance
+        Private ReadOnly AltAz As Boolean
 
         Public Sub New(id As String)
+            AltAz = id <> "ASCOM.Simulator.TelescopeRaDec"
         End Sub
 
         ''' <summary>No chooser window: the given id, or the simulator's id when none is given.</summary>
@@ -156,7 +161,7 @@ Namespace ASCOM.DriverAccess
 
         Public ReadOnly Property CanSlewAltAzAsync As Boolean
             Get
-                Return True
+                Return AltAz
             End Get
         End Property
 

@@ -17,6 +17,7 @@ Public Class AscomTests
                 f.ButtonConnect.PerformClick()
             End Sub)
         Assert.True(Run(Function() App.Form1.IsConnected), "ASCOM mount did not connect")
+        Run(Sub() App.Form1.RadioButtonSideral.PerformClick())
     End Sub
 
     Private Shared Sub DisconnectAscom()
@@ -101,6 +102,154 @@ Public Class AscomTests
         Finally
             DisconnectAscom()
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub AltAzGetAndSlewThroughTheDriver()
+        AltAzGetAndSlew("ASCOM.Simulator.Telescope")
+    End Sub
+
+    ''' <summary>A driver without Alt/Az slews: the program computes Alt/Az itself and turns the
+    ''' Alt/Az target into RA/Dec with Transform, logging it as DegreesToDMS text.</summary>
+    <Fact>
+    Public Sub AltAzGetAndSlewThroughTransformForAnRaDecDriver()
+        AltAzGetAndSlew("ASCOM.Simulator.TelescopeRaDec")
+        Dim log As String = Run(Function() PrinoLia.My.MyProject.Forms.Form_SENT_RESP_LOG.RichTextBox1.Text)
+        Dim m = Text.RegularExpressions.Regex.Matches(log, "ALT/AZ to RA > (\d\d):(\d\d):(\d\d\.\d)")
+        Assert.NotEmpty(m)
+        Dim g = m(m.Count - 1).Groups
+        Dim logged As Double = CInt(g(1).Value) + CInt(g(2).Value) / 60 + Double.Parse(g(3).Value, Globalization.CultureInfo.InvariantCulture) / 3600
+        Assert.InRange(Math.Abs(logged - Mount.TargetRa) * 3600, 0, 0.06)
+        Assert.Matches("ALT/AZ to DEC > [+-]?\d\d\*\d\d:\d\d\b", log)
+    End Sub
+
+    Private Shared Sub AltAzGetAndSlew(driverId As String)
+        Run(Sub() MySettings.Default.DriverId = driverId)
+        ConnectAscom()
+        Try
+            Run(Sub()
+                    Dim a = PrinoLia.My.MyProject.Forms.Form_AZ_EL
+                    a.Show()
+                    a.ButtonGetRD.PerformClick()
+                    Near(Mount.Altitude, If(a.ALplus.Checked, 1, -1) * (a.ALd.Value + a.ALm.Value / 60 + a.ALs.Value / 3600), 0.01)
+                    Near(Mount.Azimuth, a.AZd.Value + a.AZm.Value / 60 + a.AZs.Value / 3600, 0.01)
+                    a.ALplus.Checked = True
+                    a.ALd.Value = 40 : a.ALm.Value = 0 : a.ALs.Value = 0
+                    a.AZd.Value = 120 : a.AZm.Value = 30 : a.AZs.Value = 0
+                    a.ButtonGotoRD.PerformClick()
+                End Sub)
+            TargetIs(40, 120.5)
+            Assert.True(WaitFor(AddressOf SlewEnded, 40), "slew did not end")
+            Assert.InRange(Off(Mount.TargetRa, Mount.TargetDec), 0, 0.01)
+            Run(Sub()
+                    Dim a = PrinoLia.My.MyProject.Forms.Form_AZ_EL
+                    a.ButtonGetRD.PerformClick()
+                    Near(Mount.Altitude, a.ALd.Value + a.ALm.Value / 60 + a.ALs.Value / 3600, 0.01)
+                    Near(Mount.Azimuth, a.AZd.Value + a.AZm.Value / 60 + a.AZs.Value / 3600, 0.01)
+                    a.Hide()
+                End Sub)
+        Finally
+            DisconnectAscom()
+            Run(Sub() MySettings.Default.DriverId = "")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ParkPositionsOneThreeAndFour()
+        ConnectAscom()
+        Try
+            ' Park 1: Alt 0, Az 359:59:59 (Park 2 takes the same path with Az 90).
+            Run(Sub() Ctl(Of ToolStripMenuItem)(App.Form1, "Position1ToolStripMenuItem").PerformClick())
+            TargetIs(0, 359.9997)
+            Assert.Contains("Goto Park 1 successful", Run(Function() App.Form1.StatusLabel.Text))
+            ' Park 3: altitude = the mount's latitude, azimuth 0, that is the pole.
+            Run(Sub() Ctl(Of ToolStripMenuItem)(App.Form1, "Position3ToolStripMenuItem").PerformClick())
+            Assert.InRange(Mount.TargetDec, 89.99, 90)
+            ' Park 4: the position set in the Alt/Az window.
+            Run(Sub()
+                    Dim a = PrinoLia.My.MyProject.Forms.Form_AZ_EL
+                    a.Show()
+                    a.ALplus.Checked = True
+                    a.ALd.Value = 20 : a.ALm.Value = 15 : a.ALs.Value = 0
+                    a.AZd.Value = 200 : a.AZm.Value = 0 : a.AZs.Value = 0
+                    a.ButtonSetPark4.PerformClick()
+                    App.Form1.Position4ToolStripMenuItem.PerformClick()
+                End Sub)
+            TargetIs(20.25, 200)
+            Assert.True(Mount.Slewing)
+            Run(Sub() PrinoLia.My.MyProject.Forms.Form_AZ_EL.ButtonStop.PerformClick())
+            Assert.False(Mount.Slewing)
+        Finally
+            Run(Sub()
+                    PrinoLia.My.MyProject.Forms.Form_AZ_EL.ButtonClearPark4.PerformClick()
+                    PrinoLia.My.MyProject.Forms.Form_AZ_EL.Hide()
+                End Sub)
+            DisconnectAscom()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub RaDecGetGotoAndReCalibrate()
+        ConnectAscom()
+        Try
+            Dim ra, dec As Double
+            Run(Sub()
+                    Dim r = PrinoLia.My.MyProject.Forms.Form_RA_DEC
+                    r.Show()
+                    r.ButtonGetRD.PerformClick()
+                    Near(Mount.Ra * 15, 15 * (r.RAh.Value + r.RAm.Value / 60 + (r.RAs.Value + r.RAss.Value / 10) / 3600), 0.001)
+                    Near(Mount.Dec, If(r.DECplus.Checked, 1, -1) * (r.DECd.Value + r.DECm.Value / 60 + r.DECs.Value / 3600), 0.001)
+                    ' Goto 20 minutes of RA east and 5 degrees north of a whole degree.
+                    ra = (Math.Round(Mount.Ra * 60) + 20) Mod 1440 / 60
+                    dec = Math.Min(80, Math.Round(Mount.Dec) + 5)
+                    r.RAh.Value = Math.Floor(ra) : r.RAm.Value = Math.Round((ra - Math.Floor(ra)) * 60) : r.RAs.Value = 0 : r.RAss.Value = 0
+                    If dec < 0 Then r.DECminus.Checked = True Else r.DECplus.Checked = True
+                    r.DECd.Value = Math.Abs(dec) : r.DECm.Value = 0 : r.DECs.Value = 0
+                    r.ButtonGotoRD.PerformClick()
+                    Assert.Equal("Successful.", r.ToolStripStatusLabel.Text)
+                End Sub)
+            Assert.True(WaitFor(AddressOf SlewEnded, 40), "slew did not end")
+            Assert.InRange(Off(ra, dec), 0, 0.01)
+            ' Off by a timed move north, then Re-calibrate: the goto target is where it points.
+            Run(Sub()
+                    Dim f = App.Form1
+                    Press(f.LabelSlewRate12)
+                    f.CheckBoxSlewTime.Checked = True
+                    f.NumericUpDownSlew.Value = 1000
+                    f.ButtonN.PerformClick()
+                End Sub)
+            Threading.Thread.Sleep(1600)
+            Assert.InRange(Off(ra, dec), 0.04, 0.06)
+            Run(Sub()
+                    Dim s = PrinoLia.My.MyProject.Forms.Form_SYNC
+                    s.Show()
+                    s.ButtonReCal.PerformClick()
+                    Assert.Equal("ASCOM (Re-Cal)", s.ToolStripStatusLabel1.Text)
+                    s.Hide()
+                    PrinoLia.My.MyProject.Forms.Form_RA_DEC.Hide()
+                End Sub)
+            Assert.InRange(Off(ra, dec), 0, 0.002)
+        Finally
+            DisconnectAscom()
+        End Try
+    End Sub
+
+    Private Shared Function SlewEnded() As Boolean
+        Dim ra As Double = Mount.Ra 'brings the model up to now
+        Return Not Mount.Slewing
+    End Function
+
+    Private Shared Sub Near(expected As Double, actual As Double, tolerance As Double)
+        Dim d As Double = Math.Abs(expected - actual) Mod 360
+        Assert.True(Math.Min(d, 360 - d) <= tolerance, $"expected {expected}, got {actual}")
+    End Sub
+
+    ''' <summary>The Alt/Az of the mount's goto target now.</summary>
+    Private Shared Sub TargetIs(alt As Double, az As Double)
+        Dim a, z As Double
+        MountModel.HaDecToAltAz(Mount.Lst * 15 - Mount.TargetRa * 15, Mount.TargetDec, Mount.Latitude, a, z)
+        Near(alt, a, 0.01)
+        Near(az, z, 0.01)
     End Sub
 
     ''' <summary>A user's click on a label.</summary>
