@@ -58,7 +58,7 @@ Module JDadjust
         Dim PI, SC1X, SC1Y, SC1Z, SC2X, SC2Y, SC2Z As Double
         Ra = RaIn : Dec = DecIn
         Epoch = J2000 : Ra1 = 11.640266666666665 : Dec1 = 89.37086111111111
-        Ra1 = RAtoHours(Mid(Ra, 1, 2), Mid(Ra, 4, 2), Mid(Ra, 7, 3))
+        Ra1 = RAtoHours(Mid(Ra, 1, 2), Mid(Ra, 4, 2), Mid(Ra, 7, 4))
         Dec1 = DECtoDegs(Mid(Dec, 1, 1), Mid(Dec, 2, 2), Mid(Dec, 5, 2), Mid(Dec, 8, 2))
 
         Dim TimeA, TimeB As Double
@@ -130,7 +130,7 @@ Module JDadjust
         Dim PI, SC1X, SC1Y, SC1Z, SC2X, SC2Y, SC2Z As Double
         Ra = RaIn : Dec = DecIn
         Epoch = JDate(Yr, Mo, Da) : Ra1 = 11.640266666666665 : Dec1 = 89.37086111111111
-        Ra1 = RAtoHours(Mid(Ra, 1, 2), Mid(Ra, 4, 2), Mid(Ra, 7, 3))
+        Ra1 = RAtoHours(Mid(Ra, 1, 2), Mid(Ra, 4, 2), Mid(Ra, 7, 4))
         Dec1 = DECtoDegs(Mid(Dec, 1, 1), Mid(Dec, 2, 2), Mid(Dec, 5, 2), Mid(Dec, 8, 2))
 
         Dim TimeA, TimeB As Double

@@ -9,7 +9,7 @@ Public Class AscomTests
     Private Shared ReadOnly Mount As MountModel = MountModel.Instance
 
     ''' <summary>Selects "ASCOM" in the port list, clicks Choose and Connect.</summary>
-    Private Shared Sub ConnectAscom()
+    Friend Shared Sub ConnectAscom()
         Run(Sub()
                 Dim f = App.Form1
                 Ctl(Of ToolStripComboBox)(f, "ToolStripComboBoxCom").SelectedItem = "ASCOM"
@@ -20,7 +20,7 @@ Public Class AscomTests
         Run(Sub() App.Form1.RadioButtonSideral.PerformClick())
     End Sub
 
-    Private Shared Sub DisconnectAscom()
+    Friend Shared Sub DisconnectAscom()
         Run(Sub()
                 Dim f = App.Form1
                 If f.IsConnected Then f.ButtonConnect.PerformClick()
