@@ -444,7 +444,7 @@ Public Class Form_FocusASCOM2
     Private Sub ButtonFocusSet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonFocusSet.Click
         ' The masked text is compared numerically with MaxStep, and a larger typed value is
         ' replaced by MaxStep before the move. The mask allows at most 99999.
-        If TextBoxPos.Text > MaxStep Then TextBoxPos.Text = Format(MaxStep, "000000")
+        If TextBoxPos.Text > MaxStep Then TextBoxPos.Text = Format(MaxStep, "00000")
         FocusPos = CInt(TextBoxPos.Text)
 
         driver.Move(FocusPos)
@@ -452,7 +452,7 @@ Public Class Form_FocusASCOM2
         TimerIsMoving.Enabled = True
     End Sub
     Private Sub ButtonFocusSet2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonFocusSet2.Click
-        If TextBoxPos2.Text > MaxStep2 Then TextBoxPos2.Text = Format(MaxStep2, "000000")
+        If TextBoxPos2.Text > MaxStep2 Then TextBoxPos2.Text = Format(MaxStep2, "00000")
         FocusPos2 = CInt(TextBoxPos2.Text)
 
         driver2.Move(FocusPos2)

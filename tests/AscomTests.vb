@@ -252,6 +252,124 @@ Public Class AscomTests
         Near(az, z, 0.01)
     End Sub
 
+    ''' <summary>Focuser 1 of the ASCOM focuser window (FC with "ASCOM" chosen), then the
+    ''' settings it hands back to the main window when closed.</summary>
+    <Fact>
+    Public Sub AscomFocuserOne()
+        Run(Sub()
+                Dim f = App.Form1
+                Ctl(Of ComboBox)(f, "ComboBoxFocuser").SelectedItem = "ASCOM"
+                Ctl(Of Button)(f, "ButtonFocus").PerformClick()
+                Dim w = PrinoLia.My.MyProject.Forms.Form_FocusASCOM2
+                Assert.True(w.Visible)
+                w.TabControl1.SelectedIndex = 0
+                Ctl(Of Button)(w, "buttonChoose").PerformClick()
+                Assert.Equal("ASCOM.Simulator.Focuser", Ctl(Of Label)(w, "labelDriverId").Text)
+                Assert.True(Ctl(Of Button)(w, "ButtonProp").Enabled)
+                Ctl(Of Button)(w, "buttonConnect").PerformClick()
+                Assert.Equal("Disconnect", Ctl(Of Button)(w, "buttonConnect").Text)
+                Assert.False(Ctl(Of Button)(w, "ButtonProp").Enabled)
+                Assert.Equal("MaxStep = 50000", w.LabelMaxStep.Text)
+                Assert.Equal("Simulated absolute focuser (stand-in)", w.Label1.Text)
+                Assert.Equal(25000, CInt(w.TextBoxPos.Text))
+                ' Step size 1000, In.
+                w.NumericUpDownMoveSize.Value = 1000
+                Ctl(Of Button)(w, "ButtonFocusIn").PerformClick()
+                Assert.Equal("Moving In", w.LabelMoving.Text)
+            End Sub)
+        Assert.True(WaitFor(Function() Focuser1Stopped(24000)), "In did not reach 24000")
+        ' Reverse: In goes out.
+        Run(Sub()
+                Dim w = PrinoLia.My.MyProject.Forms.Form_FocusASCOM2
+                w.CheckBoxRev.Checked = True
+                Ctl(Of Button)(w, "ButtonFocusIn").PerformClick()
+                Assert.Equal("Moving Out", w.LabelMoving.Text)
+                w.CheckBoxRev.Checked = False
+            End Sub)
+        Assert.True(WaitFor(Function() Focuser1Stopped(25000)), "reversed In did not reach 25000")
+        ' Step size up and down by the increment.
+        Run(Sub()
+                Dim w = PrinoLia.My.MyProject.Forms.Form_FocusASCOM2
+                w.NumericUpDownIncDec.Value = 500
+                Ctl(Of Button)(w, "ButtonStepInc").PerformClick()
+                Assert.Equal(1500, w.NumericUpDownMoveSize.Value)
+                Ctl(Of Button)(w, "ButtonStepDec").PerformClick()
+                Assert.Equal(1000, w.NumericUpDownMoveSize.Value)
+                ' Save here; an absolute position past MaxStep is clamped to MaxStep; Stop.
+                Ctl(Of Button)(w, "ButtonSaveFocusPos1").PerformClick()
+                w.TextBoxPos.Text = "60000"
+                Ctl(Of Button)(w, "ButtonFocusSet").PerformClick()
+                Assert.Equal("Moving to 50000", w.LabelMoving.Text)
+            End Sub)
+        Threading.Thread.Sleep(500)
+        Dim stopped As Integer = Run(Function()
+                                         Dim w = PrinoLia.My.MyProject.Forms.Form_FocusASCOM2
+                                         Ctl(Of Button)(w, "ButtonFocusStop").PerformClick()
+                                         Return CInt(w.TextBoxPos.Text)
+                                     End Function)
+        Assert.InRange(stopped, 25200, 26000)
+        Threading.Thread.Sleep(300)
+        Assert.True(Run(Function() Focuser1Stopped(stopped)), "Stop did not stop")
+        ' Restore goes back to the saved 25000.
+        Run(Sub() Ctl(Of Button)(PrinoLia.My.MyProject.Forms.Form_FocusASCOM2, "ButtonRestoreFocusPos1").PerformClick())
+        Assert.True(WaitFor(Function() Focuser1Stopped(25000)), "Restore did not reach 25000")
+        ' Keys: Page Up steps in.
+        Run(Sub()
+                Dim w = PrinoLia.My.MyProject.Forms.Form_FocusASCOM2
+                Key(w.KeyControl, Keys.PageUp, True)
+                Key(w.KeyControl, Keys.PageUp, False)
+                Assert.Equal("Moving In", w.LabelMoving.Text)
+            End Sub)
+        Assert.True(WaitFor(Function() Focuser1Stopped(24000)), "Page Up did not reach 24000")
+        Run(Sub()
+                Dim w = PrinoLia.My.MyProject.Forms.Form_FocusASCOM2
+                Ctl(Of Button)(w, "buttonConnect").PerformClick()
+                Assert.Equal("Connect", Ctl(Of Button)(w, "buttonConnect").Text)
+                Assert.False(Ctl(Of Button)(w, "ButtonFocusIn").Enabled)
+                w.TextBoxName.Text = "Main scope"
+                w.ButtonClose.PerformClick()
+                Dim f = App.Form1
+                Assert.Equal(1000, f.MoveSize)
+                Assert.Equal(500, f.IncDecSize)
+                Assert.Equal("ASCOM.Simulator.Focuser", f.FocusASCOMid)
+                Assert.Equal("Main scope", f.FocuserASCOMname)
+            End Sub)
+    End Sub
+
+    ''' <summary>Focuser 2: its own choose, connect, and the clamp of an absolute position.</summary>
+    <Fact>
+    Public Sub AscomFocuserTwoClampsToMaxStep()
+        Run(Sub()
+                Dim f = App.Form1
+                Ctl(Of ComboBox)(f, "ComboBoxFocuser").SelectedItem = "ASCOM"
+                Ctl(Of Button)(f, "ButtonFocus").PerformClick()
+                Dim w = PrinoLia.My.MyProject.Forms.Form_FocusASCOM2
+                w.TabControl1.SelectedIndex = 1
+                Ctl(Of Button)(w, "buttonChoose2").PerformClick()
+                Ctl(Of Button)(w, "buttonConnect2").PerformClick()
+                Assert.Equal("Disconnect", Ctl(Of Button)(w, "buttonConnect2").Text)
+                Assert.Equal("MaxStep = 50000", w.LabelMaxStep2.Text)
+                w.TextBoxPos2.Text = "99999"
+                Ctl(Of Button)(w, "ButtonFocusSet2").PerformClick()
+                Assert.Equal("Moving to 50000", w.LabelMoving2.Text)
+                Ctl(Of Button)(w, "ButtonFocusStop2").PerformClick()
+                Ctl(Of Button)(w, "buttonConnect2").PerformClick()
+                Assert.Equal("Connect", Ctl(Of Button)(w, "buttonConnect2").Text)
+                w.TabControl1.SelectedIndex = 0
+                w.ButtonClose.PerformClick()
+            End Sub)
+    End Sub
+
+    Private Shared Function Focuser1Stopped(position As Integer) As Boolean
+        Dim w = PrinoLia.My.MyProject.Forms.Form_FocusASCOM2
+        Return Not w.TimerIsMoving.Enabled AndAlso CInt(w.TextBoxPos.Text) = position
+    End Function
+
+    ''' <summary>A key pressed (or let go) on a control that has the focus.</summary>
+    Private Shared Sub Key(c As Control, k As Keys, down As Boolean)
+        c.GetType().GetMethod(If(down, "OnKeyDown", "OnKeyUp"), Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(c, {New KeyEventArgs(k)})
+    End Sub
+
     ''' <summary>A user's click on a label.</summary>
     Private Shared Sub Press(c As Control)
         c.GetType().GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(c, {EventArgs.Empty})
