@@ -225,9 +225,15 @@ Partial Public Class Form1
         ' or length, they point at whatever port is now at that position.
         Dim CurrentIndexC As Integer = ToolStripComboBoxCom.SelectedIndex
         Dim CurrentIndexR As Integer = ComboBoxCom2.SelectedIndex
+        Dim CurrentIndexA As Integer = Form_Dome.ComboBoxAGF.SelectedIndex
+        Dim CurrentIndexD As Integer = Form_Dome.ComboboxAGFdsrCom.SelectedIndex
+        Dim CurrentIndexG As Integer = Form_Dome.ComboBoxAGFdebugCom.SelectedIndex
         BuildSerialPortComboBox()
         ToolStripComboBoxCom.SelectedIndex = CurrentIndexC
         ComboBoxCom2.SelectedIndex = CurrentIndexR
+        Form_Dome.ComboBoxAGF.SelectedIndex = CurrentIndexA
+        Form_Dome.ComboboxAGFdsrCom.SelectedIndex = CurrentIndexD
+        Form_Dome.ComboBoxAGFdebugCom.SelectedIndex = CurrentIndexG
         For i = 0 To SerialPortNameList.Count - 1
             Form_COM_PORTS.ListBox1.Items.Add(SerialPortNameList(i))
         Next

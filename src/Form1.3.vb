@@ -101,7 +101,7 @@ Partial Public Class Form1
 
                         If Form_Dome.DomeResponse = "" Then 'did not connect
                             ButtonConnect.PerformClick() 'Disconnect WELTEDEX
-                            If Form_Dome.SerialPort2.IsOpen Then Form_Dome.ButtonDomeConnect.PerformClick() 'Disconnect dome
+                            If Form_Dome.SocketIsOpen Then Form_Dome.ButtonDomeConnect.PerformClick() 'Disconnect dome
                             StatusColor = Color.DarkRed
                             MsgSpeak = "Dome NCO controller no response"
                             Exit Select

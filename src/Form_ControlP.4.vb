@@ -22,9 +22,8 @@ Partial Public Class Form_ControlP
 
             If DirCW.Checked Then                              '+
                 NewDomePos = NewDomePos + DomeAddAzimuth
-                ' Wraps past north, e.g. 350 + 20 = 370 becomes 10; a sum of exactly 360 stays
-                ' 360.
-                If NewDomePos > 360 Then NewDomePos = NewDomePos - 360
+                ' Wraps past north, e.g. 350 + 20 = 370 becomes 10 and 360 becomes 0.
+                If NewDomePos >= 360 Then NewDomePos = NewDomePos - 360
             End If
             If DirCCW.Checked Then
                 NewDomePos = NewDomePos - DomeAddAzimuth                            '-

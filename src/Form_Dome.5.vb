@@ -444,7 +444,6 @@ Partial Public Class Form_Dome
             GoTo ExitSub
         End Try
         UpdateStatusLine("Dome help", Color.Black)
-        TimerMoveAGF.Enabled = True
         TimerDomeMove.Enabled = True
 ExitSub:
         Me.Cursor = Cursors.Default

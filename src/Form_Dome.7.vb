@@ -287,7 +287,7 @@ SkipDSR1:
                         'connect
                         m = ""
                         Talker.SpeakAsync("opening connections")
-                        If Form1.SerialPort1.IsOpen = False Or Form1.SocketIsOpen = False Or Form1.IsConnected = False Then Form1.ButtonConnect.PerformClick()
+                        If Form1.SerialPort1.IsOpen = False And Form1.SocketIsOpen = False And Form1.IsConnected = False Then Form1.ButtonConnect.PerformClick()
                         If SerialPort2.IsOpen = False Then ButtonAGFconnect.PerformClick()
                         ' On success BreakTypeClose is set True, so the next break closes
                         ' connections again. On failure it is False, so the next break retries
@@ -299,8 +299,8 @@ SkipDSR1:
                         Else
                             'connect unsuccessful
                             BreakTypeClose = False
-                            If Form1.SerialPort1.IsOpen = False Or Form1.SocketIsOpen = False Or Form1.IsConnected = False Then m = "Reconnecting failed to mount. "
-                            If SerialPort2.IsOpen = False Or SocketIsOpen = False Then m &= "Reconnecting failed to dome controller"
+                            If Form1.SerialPort1.IsOpen = False And Form1.SocketIsOpen = False And Form1.IsConnected = False Then m = "Reconnecting failed to mount. "
+                            If SerialPort2.IsOpen = False And SocketIsOpen = False Then m &= "Reconnecting failed to dome controller"
                         End If
                     End If
 
