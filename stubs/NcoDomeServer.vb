@@ -48,14 +48,15 @@ Public Class NcoDomeServer
         DataPort = port
     End Sub
 
-    ' TCP commands on address:port, web page on address:80, locate requests on 127.0.0.255
-    ' ports 7775 (emulator modes, answered to 7776) and 7778 (mask mode, answered to 7778).
+    ' TCP commands on address:port, web page on address:80, locate requests on 127.0.0.255:7775
+    ' (the localhost emulator mode's fixed address, answered to 7776) and on the broadcast
+    ' address of address's /24 at 7778 (mask mode, answered to 7778).
     Public Shared Function Start(address As String, port As Integer) As NcoDomeServer
         Dim server As New NcoDomeServer(address, port)
         server.Listen(address, port, AddressOf server.ServeCommands)
         server.Listen(address, 80, AddressOf server.ServeWeb)
-        server.ListenLocate(7775, 7776)
-        server.ListenLocate(7778, 7778)
+        server.ListenLocate("127.0.0.255", 7775, 7776)
+        server.ListenLocate(address.Substring(0, address.LastIndexOf("."c)) & ".255", 7778, 7778)
         Return server
     End Function
 
@@ -184,15 +185,15 @@ Public Class NcoDomeServer
 
     ' ---- UDP locate ----
 
-    Private Sub ListenLocate(listenPort As Integer, answerPort As Integer)
-        Dim u As UdpClient = OpenLocate(listenPort)
-        Dim t As New Thread(Sub() LocateLoop(u, listenPort, answerPort))
+    Private Sub ListenLocate(listenAddress As String, listenPort As Integer, answerPort As Integer)
+        Dim u As UdpClient = OpenLocate(listenAddress, listenPort)
+        Dim t As New Thread(Sub() LocateLoop(u, listenAddress, listenPort, answerPort))
         t.IsBackground = True
         t.Start()
     End Sub
 
-    Private Function OpenLocate(listenPort As Integer) As UdpClient
-        Dim u As New UdpClient(New IPEndPoint(IPAddress.Parse("127.0.0.255"), listenPort))
+    Private Function OpenLocate(listenAddress As String, listenPort As Integer) As UdpClient
+        Dim u As New UdpClient(New IPEndPoint(IPAddress.Parse(listenAddress), listenPort))
         SyncLock UdpListeners
             UdpListeners.Add(u)
         End SyncLock
@@ -202,7 +203,7 @@ Public Class NcoDomeServer
     ' When the answer goes to the port the request came in on (mask mode), the asker listens
     ' on that same port of this host right after sending, so this socket is closed at once and
     ' opened again once the asker has let the port go.
-    Private Sub LocateLoop(u As UdpClient, listenPort As Integer, answerPort As Integer)
+    Private Sub LocateLoop(u As UdpClient, listenAddress As String, listenPort As Integer, answerPort As Integer)
         Try
             Do
                 Dim from As New IPEndPoint(IPAddress.Any, 0)
@@ -219,7 +220,7 @@ Public Class NcoDomeServer
                 Do While answerPort = listenPort AndAlso u.Client Is Nothing
                     If Stopped Then Exit Sub
                     Try
-                        u = OpenLocate(listenPort)
+                        u = OpenLocate(listenAddress, listenPort)
                     Catch ex As SocketException         ' still held by the asker
                         Thread.Sleep(500)
                     End Try

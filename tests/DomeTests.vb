@@ -26,6 +26,7 @@ Public Class DomeTests
                 If Not f.SocketIsOpen Then f.ButtonConnect.PerformClick()
                 Assert.True(f.SocketIsOpen, f.StatusLabel.Text)
                 f.DomeToolStripMenuItem.PerformClick()
+                Dome().DisconnectDome()
                 Dome().TabControl1.SelectedIndex = tab
                 Dome().TextBoxDomeRadius.Text = "250"
                 Dome().NumericUpDownMD.Value = 0
@@ -78,8 +79,10 @@ Public Class DomeTests
     <Fact>
     Public Sub NcoLocateFindsTheControllerOnLoopback()
         OpenDome(0)
-        ' Localhost emulator mode (127.0.0.255:7775, answer on 7776), then the network mask mode
-        ' with the loopback broadcast address (7778 both ways).
+        ' Localhost emulator mode (127.0.0.255:7775 fixed in the code, answer on 7776), then the
+        ' network mask mode with the stand-ins' loopback broadcast address (7778 both ways). Test
+        ' runs in parallel under other prefixes share 127.0.0.255:7775, so there the first mode
+        ' may find another run's NCO stand-in (127.0.N.2).
         For Each mode In {"localhost", "mask"}
             Run(Sub()
                     Dim d = Dome()
@@ -87,14 +90,16 @@ Public Class DomeTests
                     If mode = "localhost" Then
                         If Not d.UseLocalhostToLocateDomeControllerEmulatorToolStripMenuItem.Checked Then d.UseLocalhostToLocateDomeControllerEmulatorToolStripMenuItem.PerformClick()
                     Else
-                        d.ToolStripTextBoxMask.Text = "127.0.0.255"
+                        d.ToolStripTextBoxMask.Text = Net & ".255"
                         If Not d.UseNetworkMaskBelowToLocateDomeControllerToolStripMenuItem.Checked Then d.UseNetworkMaskBelowToLocateDomeControllerToolStripMenuItem.PerformClick()
                     End If
-                    Assert.Equal("127.0.0.255", d.LabelNet.Text)
+                    Assert.Equal(If(mode = "localhost", "127.0.0.255", Net & ".255"), d.LabelNet.Text)
                     d.ButtonLocate.PerformClick()
                 End Sub)
-            Assert.True(WaitFor(Function() Dome().LabelRemoteIP.Text = Net & ".2", 6), mode & ": " & Run(Function() Status()))
-            Assert.True(Run(Function() Status().StartsWith("NCO Dome Controller " & Net & ".2:7777  IP " & Net & ".2")))
+            Dim found = If(mode = "localhost", "127\.0\.\d+\.2", Regex.Escape(Net & ".2"))
+            Assert.True(WaitFor(Function() Regex.IsMatch(Dome().LabelRemoteIP.Text, "^" & found & "$"), 6), mode & ": " & Run(Function() Status()))
+            Dim ip = Run(Function() Dome().LabelRemoteIP.Text)
+            Assert.True(Run(Function() Status().StartsWith("NCO Dome Controller " & ip & ":7777  IP " & ip)))
         Next
     End Sub
 
@@ -132,8 +137,8 @@ Public Class DomeTests
                 Dome().CommandsSentResponseToolStripMenuItem1.PerformClick()
                 Dim log = PrinoLia.My.MyProject.Forms.Form_DOME_SENT_RESP_LOG
                 Assert.True(log.Visible)
-                Assert.Contains("Sent > HELP", log.RichTextBox1.Text)
-                Assert.Contains("Resp < OK 000", log.RichTextBox1.Text)
+                Assert.Contains("Sent > V", log.RichTextBox1.Text)
+                Assert.Contains("Resp < NCO dome controller 1.0", log.RichTextBox1.Text)
                 log.Hide()
             End Sub)
         DisconnectNco()
@@ -452,6 +457,7 @@ Public Class DomeTests
         OpenDome(0)
         Run(Sub()
                 Dim f = App.Form1
+                Dome().NumericUpDownTrack.Value = 1
                 Dome().ToolStripTextBoxIP.Text = Net & ".2"
                 Dome().UseIPAddressBelowForDomeControllerToolStripMenuItem.PerformClick()
                 If Dome().SocketIsOpen Then Dome().ButtonDomeConnect.PerformClick()
@@ -463,12 +469,14 @@ Public Class DomeTests
                 Ctl(Of System.Windows.Forms.Timer)(f, "TimerAutoDomeTrack").Enabled = True
             End Sub)
         Assert.True(WaitFor(Function() Dome().CheckBoxTrack.Checked, 15), Run(Function() App.Form1.StatusLabel.Text))
+        ' The first tracking tick turns the dome to the calc (the AGF tab's "Set to calc Az"
+        ' that AutoDomeTrack also clicks is hidden on the NCO tab, so that click does nothing).
+        Assert.True(WaitFor(Function() Dome().TrackBarDome.Value = 40 AndAlso Dome().LabelCalc.Text = "040", 10))
         Run(Sub()
                 Dim f = App.Form1
                 Assert.True(f.SocketIsOpen)
                 Assert.True(Dome().SocketIsOpen)
                 Assert.True(f.CheckBoxDT.Checked)
-                Assert.Equal(40, Dome().TrackBarDome.Value)
                 f.CheckBoxDT.Checked = False
                 f.AutoDomeTrackStartup.PerformClick()
                 Assert.False(f.AutoDomeTrackStartup.Checked)
