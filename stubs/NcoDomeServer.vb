@@ -81,6 +81,8 @@ Public Class NcoDomeServer
                 StartAz = HomeAz
                 Known = True
                 Homing = False
+            ElseIf GotoAz >= 0 Then
+                StartAz = GotoAz                ' a goto ends on its target, not a rounding below it
             Else
                 StartAz = Wrap(StartAz + Dir * travelled)
             End If

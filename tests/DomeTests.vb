@@ -219,7 +219,7 @@ Public Class DomeTests
                 Assert.True(Dome().TimerTrack.Enabled)
             End Sub)
         MountModel.Instance.SlewToAltAz(20.3, 40)
-        Assert.True(WaitFor(Function() DomeAz() = 20 AndAlso Dome().TrackBarDome.Value = 20, 15), Run(Function() Status()))
+        Assert.True(WaitFor(Function() DomeAz() = 20 AndAlso Dome().TrackBarDome.Value = 20, 15), Run(Function() PrinoLia.My.MyProject.Forms.Form_DOME_SENT_RESP_LOG.RichTextBox1.Text))
         Run(Sub()
                 Assert.Equal(Status(), App.Form1.TextBoxDome.Text)
                 App.Form1.CheckBoxDT.Checked = False
