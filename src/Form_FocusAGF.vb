@@ -678,16 +678,16 @@ L0:
         ' to 0. A count of 0 sends nothing.
         If InOutCount > 0 Then               ' issue Out commands to move toward zero
             TimerHomeI.Interval = InOutCount
-            AGF_Command("In")
             TimerHomeI.Enabled = True
+            AGF_Command("In")
             ProgI = (TimerHomeI.Interval / TimerProgI.Interval) - 1
             TimerProgI.Enabled = True
         End If
         ' A negative count runs Out for its absolute value.
         If InOutCount < 0 Then               ' issue In commands to move toward zero
             TimerHomeO.Interval = InOutCount * -1
-            AGF_Command("Out")
             TimerHomeO.Enabled = True
+            AGF_Command("Out")
             ProgO = (TimerHomeO.Interval / TimerProgO.Interval) - 1
             TimerProgO.Enabled = True
         End If
@@ -697,15 +697,15 @@ L0:
         ' Same as ButtonHomeF: a positive count runs In2 and a negative one runs Out2.
         If InOutCount2 > 0 Then               ' issue Out commands to move toward zero
             TimerHomeI2.Interval = InOutCount2
-            AGF_Command("In2")
             TimerHomeI2.Enabled = True
+            AGF_Command("In2")
             ProgI2 = (TimerHomeI2.Interval / TimerProgI2.Interval) - 1
             TimerProgI2.Enabled = True
         End If
         If InOutCount2 < 0 Then               ' issue In commands to move toward zero
             TimerHomeO2.Interval = InOutCount2 * -1
-            AGF_Command("Out2")
             TimerHomeO2.Enabled = True
+            AGF_Command("Out2")
             ProgO2 = (TimerHomeO2.Interval / TimerProgO2.Interval) - 1
             TimerProgO2.Enabled = True
         End If
