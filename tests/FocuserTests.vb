@@ -182,4 +182,159 @@ Public Class FocuserTests
             End Sub)
     End Sub
 
+    ' Opens the MoonLite window through FC and connects it to a port (disconnecting first).
+    Private Shared Function OpenMoonLite(port As String, stand As Integer, dual As Boolean) As PrinoLia.Form_FocusML
+        Dim f As PrinoLia.Form_FocusML = Nothing
+        Run(Sub()
+                OpenFocuser(2)
+                f = Forms.Form_FocusML
+                Assert.True(f.Visible)
+                If f.SerialPort1.IsOpen Then f.ButtonConnect.PerformClick()
+                If f.DualMotorController.Checked <> dual Then f.DualMotorController.PerformClick()
+            End Sub)
+        Link(port, Net & ".1", stand)
+        Run(Sub()
+                SelectPort(f.ToolStripComboBoxCom, port)
+                f.ButtonConnect.PerformClick()
+            End Sub)
+        Return f
+    End Function
+
+    Private Shared Function Stopped(f As PrinoLia.Form_FocusML) As Boolean
+        Return WaitFor(Function() Not f.TimerM1.Enabled AndAlso Not f.TimerM2.Enabled)
+    End Function
+
+    <Fact>
+    Public Sub MoonLiteMovesBothMotorsToPositionsAndByIncrements()
+        Dim f = OpenMoonLite("COM9", 7802, True)
+        Dim p1, p2 As Integer
+        Run(Sub()
+                Assert.Equal("250 PPS", f.TextBoxGetSpeed1.Text)
+                Assert.Equal("Full", f.TextBoxStep1.Text)
+                Assert.Equal("250 PPS", f.TextBoxGetSpeed2.Text)
+                p1 = CInt(f.TextBoxCurPos1.Text)
+                p2 = CInt(f.TextBoxCurPos2.Text)
+                f.ComboBoxInc1.SelectedItem = "100"
+                f.ButtonOut1.PerformClick()
+                Assert.True(f.LabelMovingM1.Visible)
+            End Sub)
+        Assert.True(Stopped(f))
+        Run(Sub()
+                Assert.Equal(Format(p1 + 100, "00000"), f.TextBoxCurPos1.Text)
+                Assert.Equal("100 Out", f.TextBoxIOcount1.Text)
+                Assert.False(f.LabelMovingM1.Visible)
+                f.ButtonSavePos1.PerformClick()
+                f.TextBoxNewPos1.Text = Format(p1 + 40, "00000")
+                f.ButtonSetNewPos1.PerformClick()
+                f.TextBoxNewPos1.Text = ""
+                f.ButtonGetNewPos1.PerformClick()
+                Assert.Equal(Format(p1 + 40, "00000"), f.TextBoxNewPos1.Text)
+                f.ButtonMoveNewPos1.PerformClick()
+            End Sub)
+        Assert.True(Stopped(f))
+        Run(Sub()
+                Assert.Equal(Format(p1 + 40, "00000"), f.TextBoxCurPos1.Text)
+                f.ButtonRestorePos1.PerformClick()
+            End Sub)
+        Assert.True(Stopped(f))
+        Run(Sub()
+                Assert.Equal(Format(p1 + 100, "00000"), f.TextBoxCurPos1.Text)
+                f.ComboBoxMotorSpeed1.SelectedIndex = 3
+                f.ButtonSetSpeed1.PerformClick()
+                Assert.Equal("125 PPS", f.TextBoxGetSpeed1.Text)
+                f.ButtonSetStepHalf1.PerformClick()
+                Assert.Equal("Half", f.TextBoxStep1.Text)
+                f.ButtonSetStepFull1.PerformClick()
+                Assert.Equal("Full", f.TextBoxStep1.Text)
+                ' In by 1000 at 125 a second, stopped on the way.
+                f.ComboBoxInc1.SelectedItem = "1000"
+                f.ButtonIn1.PerformClick()
+            End Sub)
+        Thread.Sleep(400)
+        Run(Sub() f.ButtonFocusStop1.PerformClick())
+        Assert.True(Stopped(f))
+        Run(Sub()
+                Assert.InRange(CInt(f.TextBoxCurPos1.Text), p1 + 100 - 900, p1 + 100 - 10)
+                Assert.Equal("-900 In", f.TextBoxIOcount1.Text)
+                Raise(f.LabelZeroInOut1, "OnClick", EventArgs.Empty)
+                Assert.Equal("0", f.TextBoxIOcount1.Text)
+                f.ComboBoxMotorSpeed1.SelectedIndex = 4
+                f.ButtonSetSpeed1.PerformClick()
+
+                ' Motor 2 by key: PgUp moves In by its increment.
+                f.TabControl1.SelectedIndex = 1
+                f.ComboBoxInc2.SelectedItem = "50"
+                Press(Ctl(Of PrinoLia.KeyButton)(f, "KeyControl"), Keys.PageUp)
+                Assert.True(f.LabelMovingM2.Visible)
+            End Sub)
+        Assert.True(Stopped(f))
+        Run(Sub()
+                Assert.Equal(Format(p2 - 50, "00000"), f.TextBoxCurPos2.Text)
+                Assert.Equal("-50 In", f.TextBoxIOcount2.Text)
+                f.CheckRunningForMotor2ToolStripMenuItem.PerformClick()
+                Assert.EndsWith("Motor 2 Not Moving" & vbCrLf, f.TextBox1.Text)
+                f.GetTemperatureToolStripMenuItem.PerformClick()
+                Assert.EndsWith("Current temperature 22.0°C (71.6°F)" & vbCrLf, f.TextBox1.Text)
+                f.ComboBoxRedBacklight.SelectedIndex = 200
+                f.SetRedLedBacklight.PerformClick()
+                f.GetRedLedBacklight.PerformClick()
+                Assert.EndsWith("Current RED Led Backlight value 200" & vbCrLf, f.TextBox1.Text)
+                f.ButtonConnect.PerformClick()
+                Assert.False(f.TabPage1.Enabled)
+                f.ButtonClose.PerformClick()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub MoonLitePositionsTravelAsFourHexDigits()
+        Dim f = OpenMoonLite("COM9", 7802, False)
+        Run(Sub()
+                f.ShowCommandsSent.Checked = True
+                f.TabControl1.SelectedIndex = 0
+                Dim shown As New List(Of String)
+                For Each typed In {"99999", "00016", "43981"}
+                    f.TextBoxCurPos1.Text = typed
+                    f.ButtonSetCurPos1.PerformClick()
+                    f.TextBoxCurPos1.Text = ""
+                    f.ButtonGetCurPos1.PerformClick()
+                    shown.Add(f.TextBoxCurPos1.Text)
+                Next
+                Assert.Contains("M1--> :SPFFFF#", f.TextBox1.Text)
+                Assert.Contains("M1--> :SP0010#", f.TextBox1.Text)
+                Assert.Contains("M1--> :SPABCD#", f.TextBox1.Text)
+                Assert.Equal({"65535", "00016", "43981"}, shown)
+                Assert.False(f.TabPage2.Enabled)
+                f.ShowCommandsSent.Checked = False
+                f.ButtonConnect.PerformClick()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub MoonLiteFirmwareIsTwoCharactersAndOtherRepliesTimeOut()
+        Dim f = OpenMoonLite("COM9", 7802, False)
+        Run(Sub()
+                f.ClearLoggingToolStripMenuItem.PerformClick()
+                f.ServoControllerVersionToolStripMenuItem.PerformClick()
+                Assert.EndsWith("Firmware verison 10" & vbCrLf, f.TextBox1.Text)
+                Assert.DoesNotContain("Timeout", f.TextBox1.Text)
+                f.ButtonConnect.PerformClick()
+            End Sub)
+        ' A device whose replies never end in "#" (the AGF box): each query gives up after the
+        ' read timeout, and the position box keeps what it showed.
+        Dim timeout = Run(Function() Forms.Form_ControlP.ReadTimeoutComboBox.SelectedIndex)
+        Run(Sub()
+                Forms.Form_ControlP.ReadTimeoutComboBox.SelectedIndex = 0
+                f.TextBoxCurPos1.Text = "00123"
+            End Sub)
+        Dim watch = Stopwatch.StartNew()
+        f = OpenMoonLite("COM18", 7801, False)
+        Run(Sub()
+                Assert.InRange(watch.Elapsed.TotalSeconds, 3, 7)
+                Assert.Equal(3, Text.RegularExpressions.Regex.Matches(f.TextBox1.Text, "Timeout reading response").Count)
+                Assert.Equal("00123", f.TextBoxCurPos1.Text)
+                f.ButtonConnect.PerformClick()
+                Forms.Form_ControlP.ReadTimeoutComboBox.SelectedIndex = timeout
+            End Sub)
+    End Sub
+
 End Class
