@@ -53,6 +53,19 @@ Public Class FocuserTests
         Run(Sub() Forms.Form_FOCUS.ButtonFocusRestore.PerformClick())
         Assert.True(WaitFor(Function() Forms.Form_FOCUS.TextBoxFocusCount.Text = "0"))
         Assert.InRange(model.FocusPosition - start, -2, 2)
+        Run(Sub()
+                Forms.Form_FOCUS.NumericUpDownFocus.Value = 5000
+                Forms.Form_FOCUS.ButtonFocusIn.PerformClick()
+            End Sub)
+        Thread.Sleep(300)
+        Run(Sub()
+                Forms.Form_FOCUS.ButtonFocusStop.PerformClick()
+                Assert.False(Forms.Form_FOCUS.TimerI.Enabled)
+            End Sub)
+        Thread.Sleep(150)
+        start = model.FocusPosition
+        Thread.Sleep(300)
+        Assert.Equal(start, model.FocusPosition)
 
         ' Held: In while the button is down, Stop on release; then Zero, KB and "?".
         Run(Sub()
