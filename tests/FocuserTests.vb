@@ -75,6 +75,7 @@ Public Class FocuserTests
             End Sub)
         Thread.Sleep(500)
         Run(Sub() Raise(Forms.Form_FOCUS.ButtonFocusIn, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)))
+        Thread.Sleep(150)
         Dim held = model.FocusPosition - start
         Assert.InRange(held, -140, -80)                          ' about 0.5 s at 200 a second
         Thread.Sleep(300)
@@ -86,6 +87,7 @@ Public Class FocuserTests
             End Sub)
         Thread.Sleep(300)
         Run(Sub() Raise(App.Form1.KeyControl, "OnKeyUp", New KeyEventArgs(Keys.PageDown)))
+        Thread.Sleep(150)
         Assert.InRange(model.FocusPosition - start - held, 40, 100)
         Run(Sub()
                 Dim f = Forms.Form_FOCUS
