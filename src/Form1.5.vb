@@ -322,7 +322,7 @@ Partial Public Class Form1
         My.Settings.SetMeridianOffsetOnConnect = SetMeridianOffsetOnConnect
         My.Settings.PwrRelay1 = PwrRelay1
         My.Settings.PwrRelay2 = PwrRelay2
-        My.Settings.PwrRelay2 = PwrRelay3
+        My.Settings.PwrRelay3 = PwrRelay3
         My.Settings.PwrRelay1Name = PwrRelay1Name
         My.Settings.PwrRelay2Name = PwrRelay2Name
         My.Settings.PwrRelay3Name = PwrRelay3Name

@@ -15,7 +15,7 @@ Partial Public Class Form1
         If TimerN.Enabled = True Or TimerS.Enabled = True Or TimerE.Enabled = True Or TimerW.Enabled = True Then
             ButtonSlewStop.PerformClick()
         End If
-        If TimerAltStopDeg.Enabled = True Or TimerO.Enabled = True Then
+        If Form_FOCUS.TimerI.Enabled = True Or Form_FOCUS.TimerO.Enabled = True Then
             Form_FOCUS.ButtonFocusStop.PerformClick()
         End If
     End Sub

@@ -357,6 +357,7 @@ Partial Public Class Form1
                 UpdateStatusLine(S, Color.Black)
                 Talker.SpeakAsync(S)
                 If AltTimerPark Then
+                    M = S
                     ParkOnStop()
                 End If
                 CheckDisconnect()
