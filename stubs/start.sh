@@ -9,8 +9,6 @@ BIN=$ROOT/src/bin/Debug/net48
 [ -f "$BIN/PrinoLia.exe" ] || dotnet build PrinoLia.slnx -v q || exit 1
 gcc -shared -fPIC -o "$BIN/ptyshim.so" stubs/ptyshim.c -ldl || exit 1
 cd "$BIN" || exit 1
-# No sound card here: a null ALSA device, or Mono's SoundPlayer (My.Computer.Audio.Play) hangs.
-printf 'pcm.!default { type null }\n' > asound.conf && export ALSA_CONFIG_PATH=$PWD/asound.conf
 
 mono StandIns.exe &
 PIDS=$!
