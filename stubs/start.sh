@@ -23,7 +23,7 @@ link COM9 tcp:127.0.0.1:7802     # MoonLite-style focuser
 # DSR switch box: COM10 carries only modem lines (set through PTYSHIM_LINES).
 socat pty,link=COM2,raw,echo=0 pty,link=COM12,raw,echo=0 & PIDS="$PIDS $!"
 socat pty,link=COM10,raw,echo=0 pty,link=COM20,raw,echo=0 & PIDS="$PIDS $!"
-trap 'kill $PIDS 2>/dev/null' EXIT
+trap 'for p in $PIDS; do kill -STOP $p; pkill -P $p; kill -KILL $p; done 2>/dev/null' EXIT
 sleep 2
 
 # Settings (Mono keeps them in this file): device addresses always point at the stand-ins.
