@@ -13,7 +13,7 @@ cd "$BIN" || exit 1
 mono StandIns.exe &
 PIDS=$!
 # COM port names the program opens from its working folder (Mono opens a relative name there).
-link() { while :; do socat pty,link=$1,raw,echo=0,waitslave "$2" 2>/dev/null || sleep 1; done & PIDS="$PIDS $!"; }
+link() { while :; do socat pty,link=$1,raw,echo=0,waitslave,pty-interval=0.05 "$2" 2>/dev/null || sleep 1; done & PIDS="$PIDS $!"; }
 link COM5 tcp:127.0.0.1:7777     # mount
 link COM6 tcp:127.0.0.3:7777     # AGF dome controller
 link COM7 tcp:127.0.0.3:7778     # AGF dome controller debug output
