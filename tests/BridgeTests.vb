@@ -80,6 +80,10 @@ Public Class BridgeTests
         Assert.Equal(10, MountModel.Instance.TargetRa, 6)
         Assert.Equal("1", Ask(":Sd +20*00:00#", "1"))
         Assert.Equal(20, MountModel.Instance.TargetDec, 6)
+        ' A command without reply is relayed and nothing is written back.
+        Other.Write(":RT9#")
+        Assert.True(WaitFor(Function() MountModel.Instance.TrackCode = 9))
+        Assert.Equal("West#", Ask(":pS#", "#"))
         Run(Sub() Ctl(Of Button)(App.Form1, "ButtonConnect2").PerformClick())
         Run(Sub() Assert.Equal("Connect 2", Ctl(Of Button)(App.Form1, "ButtonConnect2").Text))
     End Sub
