@@ -161,6 +161,7 @@ Public Class SettingsTests
     Public Sub CP4GetIpAsksTheMountAndFillPutsItInTheAddressBox()
         Dim net = If(Environment.GetEnvironmentVariable("PRINOLIA_TEST_NET"), "127.0.0")
         MountServer.Start(net & ".6", 23)
+        DisconnectMount()
         Dim address = Run(Function() PrinoLia.My.MyProject.Forms.Form_ControlP.APip.Text)
         Run(Sub()
                 Dim p = PrinoLia.My.MyProject.Forms.Form_ControlP
