@@ -22,9 +22,11 @@ Public Class SettingsTests
                     p.CheckBoxAlwaysOnTop.Checked = False
                     Assert.False(f.TopMost)
 
+                    Dim hover = f.ActiveColor
                     f.ActiveColor = Color.Red
                     p.ButtonResetMouseHoverColor.PerformClick()
                     Assert.Equal(PrinoLia.My.Settings.ActiveColorDefault, f.ActiveColor)
+                    f.ActiveColor = hover
 
                     p.CheckBoxErrorMsgBox.Checked = Not p.CheckBoxErrorMsgBox.Checked
                     Assert.Equal(p.CheckBoxErrorMsgBox.Checked, f.ErrorMsgBox)
