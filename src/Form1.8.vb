@@ -611,10 +611,8 @@ Partial Public Class Form1
                         ' One degree of hour angle is 4 minutes of time. For example
                         ' AP_MeridianDeg = -20 and MinsToMerStop = 30 gives |-80 - 30| = 110
                         ' minutes, shown as 01h:50m.
-                        MinsToMerStop2 = Abs(AP_MeridianDeg * 4 - MinsToMerStop)
+                        MinsToMerStop2 = CInt(Abs(AP_MeridianDeg * 4 - MinsToMerStop))
                         Mer2_hours = Int(MinsToMerStop2 / 60)
-                        ' CInt rounds the leftover minutes, so a value like 59.6 can show as 60m
-                        ' beside the hour.
                         Mer2_mins = CInt(MinsToMerStop2 - (Mer2_hours * 60))
                         .SelectionColor = Lcolor
                         .SelectedText = "Mer.Stop: "

@@ -529,8 +529,8 @@ Module GetScopePos
     ''' Degrees to hours and minutes at 15° per hour. Example: 22.5 gives "01h:30m".
     ''' </summary>
     Private Function DegToHourMin(ByVal deg As Single) As String
-        Dim Hour As Single = deg / 15.0
-        Dim min As Single = Math.Round((Hour - Int(deg / 15)) * 60F)
+        Dim Hour As Single = Math.Round(deg * 4.0F) / 60 ' whole minutes, 4 per degree
+        Dim min As Single = Math.Round((Hour - Int(Hour)) * 60F)
         DegToHourMin = Format(Int(Hour), "00h:") & Format(min, "00m")
     End Function
 

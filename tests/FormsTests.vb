@@ -180,6 +180,18 @@ Public Class FormsTests
             End Sub)
     End Sub
 
+    ''' <summary>Time to the meridian is rounded to whole minutes before it is split into hours and minutes.</summary>
+    <Fact>
+    Public Sub MonitorShowsFullHourToTheMeridian()
+        Connect()
+        Place(-0.995, 30) ' 59.7 minutes east of the meridian
+        Run(Sub()
+                Ctl(Of ToolStripMenuItem)(App.Form1, "ScopePositionToolStripMenuItem").PerformClick()
+                Assert.Contains("To Meridian (01h:00m)", Forms.Form_Monitor.TextPos.Text)
+                Forms.Form_Monitor.Close()
+            End Sub)
+    End Sub
+
     ''' <summary>An open monitor says "Not connected" after a disconnect and is filled again by the next connect.</summary>
     <Fact>
     Public Sub MonitorIsUpdatedOnConnect()
