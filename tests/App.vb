@@ -84,7 +84,21 @@ Friend Module App
                           End Try
                           done.Set()
                       End Sub)
-        Assert.True(done.Wait(30000), "UI action did not finish (a modal box is open?)")
+        If Not done.Wait(30000) Then
+            ' A modal box holds the action: name it and close it, so the next tests can go on.
+            Dim boxes = ""
+            Dim closed As New ManualResetEventSlim
+            f.BeginInvoke(Sub()
+                              For Each box In Application.OpenForms.Cast(Of Form)().Where(Function(o) o.Modal).ToList()
+                                  Dim text = box.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+                                  boxes &= "[" & box.Text & ": " & If(text Is Nothing, "", text.GetValue(box)) & "] "
+                                  box.Close()
+                              Next
+                              closed.Set()
+                          End Sub)
+            closed.Wait(5000)
+            Assert.True(False, "UI action did not finish; modal boxes: " & boxes)
+        End If
         If failure IsNot Nothing Then Throw New Exception("UI action failed", failure)
         Return result
     End Function
