@@ -3,41 +3,31 @@
 ' port 23 it speaks like a CP4 board's Ethernet port: version "VCP4-...", 17-character status
 ' word, and every reply followed by a line feed.
 Imports System.Globalization
-Imports System.Net
 Imports System.Net.Sockets
 Imports System.Text
-Imports System.Threading
 
 Public Class MountServer
+    Inherits StandInServer
 
     Private ReadOnly Model As MountModel = MountModel.Instance
+    Private ReadOnly Address As String 'answered to :ICp#
     Private ReadOnly Cp4 As Boolean
     Private GotoAltAz As Boolean 'the last target pair set was :Sa/:Sz
 
-    Private Sub New(cp4 As Boolean)
+    Private Sub New(address As String, cp4 As Boolean)
+        Me.Address = address
         Me.Cp4 = cp4
     End Sub
 
     ''' <summary>Listens on address:port (port 23 = CP4 framing) on a background thread.</summary>
-    Public Shared Sub Start(address As String, port As Integer)
-        Dim listener As New TcpListener(IPAddress.Parse(address), port)
-        listener.Start()
-        Dim server As New MountServer(port = 23)
-        Dim t As New Thread(Sub()
-                                Do
-                                    Dim client As TcpClient = listener.AcceptTcpClient()
-                                    Dim c As New Thread(Sub() server.Serve(client)) With {.IsBackground = True}
-                                    c.Start()
-                                Loop
-                            End Sub) With {.IsBackground = True}
-        t.Start()
+    Public Shared Function Start(address As String, port As Integer) As MountServer
+        Dim server As New MountServer(address, port = 23)
+        server.Listen(address, port, AddressOf server.Serve)
         Console.WriteLine("Mount on " & address & ":" & port & If(port = 23, " (CP4 framing)", ""))
-    End Sub
+        Return server
+    End Function
 
-    Private Sub Serve(client As TcpClient)
-        client.NoDelay = True
-        Dim localIp As String = CType(client.Client.LocalEndPoint, IPEndPoint).Address.ToString()
-        Dim stream As NetworkStream = client.GetStream()
+    Private Sub Serve(stream As NetworkStream)
         Dim buf(1023) As Byte
         Dim pending As String = ""
         Try
@@ -48,23 +38,18 @@ Public Class MountServer
                 Dim cut As Integer = pending.LastIndexOf("#"c)
                 If cut < 0 Then Continue Do
                 For Each cmd In pending.Substring(0, cut).Split("#"c)
-                    Dim reply As String = Answer(cmd & "#", localIp)
-                    If reply IsNot Nothing Then
-                        If Cp4 Then reply &= vbLf
-                        Dim bytes As Byte() = Encoding.ASCII.GetBytes(reply)
-                        stream.Write(bytes, 0, bytes.Length)
-                    End If
+                    Dim reply As String = Answer(cmd & "#")
+                    If reply IsNot Nothing Then Send(stream, If(Cp4, reply & vbLf, reply))
                 Next
                 pending = pending.Substring(cut + 1)
             Loop
         Catch ex As Exception
             Console.WriteLine("Mount client: " & ex.Message)
         End Try
-        client.Close()
     End Sub
 
     ''' <summary>The reply to one command (ending in "#"), or Nothing for commands without one.</summary>
-    Private Function Answer(cmd As String, localIp As String) As String
+    Private Function Answer(cmd As String) As String
         Dim m As MountModel = Model
         Dim arg As String = If(cmd.Length > 4, cmd.Substring(3, cmd.Length - 4), "")
         Select Case cmd
@@ -82,7 +67,7 @@ Public Class MountServer
             Case ":GG#" : Return m.UtcOffset.ToString("+00.0;-00.0", CultureInfo.InvariantCulture) & "#"
             Case ":V#" : Return If(Cp4, "VCP4-P02-01#", "V2#")
             Case ":GOS#" : Return StatusWord()
-            Case ":ICp#" : Return localIp & "#"
+            Case ":ICp#" : Return Address & "#"
             Case ":CMR#", ":CM#"
                 m.SyncToTarget()
                 Return ("Synced " & Hms(m.Ra) & " " & Dms(m.Dec, 2)).PadRight(32) & "#"
