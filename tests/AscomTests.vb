@@ -73,7 +73,7 @@ Public Class AscomTests
             Dim dec0 As Double = Mount.Dec
             Run(Sub()
                     Dim f = App.Form1
-                    Press(f.LabelSlewRate12)
+                    Click(f.LabelSlewRate12)
                     f.CheckBoxSlewTime.Checked = True
                     f.NumericUpDownSlew.Value = 1000
                     f.ButtonN.PerformClick()
@@ -84,7 +84,7 @@ Public Class AscomTests
             Dim ra0 As Double = Mount.Ra
             Run(Sub()
                     Dim f = App.Form1
-                    Press(f.LabelSlewRate64)
+                    Click(f.LabelSlewRate64)
                     f.CheckBoxSlewTime.Checked = False
                     Hold(f.ButtonW, True)
                 End Sub)
@@ -213,7 +213,7 @@ Public Class AscomTests
             ' Off by a timed move north, then Re-calibrate: the goto target is where it points.
             Run(Sub()
                     Dim f = App.Form1
-                    Press(f.LabelSlewRate12)
+                    Click(f.LabelSlewRate12)
                     f.CheckBoxSlewTime.Checked = True
                     f.NumericUpDownSlew.Value = 1000
                     f.ButtonN.PerformClick()
@@ -367,17 +367,12 @@ Public Class AscomTests
 
     ''' <summary>A key pressed (or let go) on a control that has the focus.</summary>
     Private Shared Sub Key(c As Control, k As Keys, down As Boolean)
-        c.GetType().GetMethod(If(down, "OnKeyDown", "OnKeyUp"), Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(c, {New KeyEventArgs(k)})
-    End Sub
-
-    ''' <summary>A user's click on a label.</summary>
-    Private Shared Sub Press(c As Control)
-        c.GetType().GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(c, {EventArgs.Empty})
+        Raise(c, If(down, "OnKeyDown", "OnKeyUp"), New KeyEventArgs(k))
     End Sub
 
     ''' <summary>Mouse button down (or up) on a button, as a held press.</summary>
     Private Shared Sub Hold(c As Control, down As Boolean)
-        c.GetType().GetMethod(If(down, "OnMouseDown", "OnMouseUp"), Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(c, {New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)})
+        Raise(c, If(down, "OnMouseDown", "OnMouseUp"), New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
     End Sub
 
 End Class

@@ -1,7 +1,6 @@
 ' The dome window (Menu > Dome control...) with the NCO (tab 0) and AGF (tab 1) stand-ins, the
 ' main window's "Dome" box, Auto Dome Track at Startup, the dome test of Settings tab 4 and the
 ' DSR switch box.
-Imports System.Reflection
 Imports System.Text.RegularExpressions
 Imports System.Threading
 Imports PrinoLia
@@ -68,8 +67,7 @@ Public Class DomeTests
 
     ''' <summary>A mouse press or release on a button, as the jog buttons need.</summary>
     Private Shared Sub Mouse(b As Button, down As Boolean)
-        GetType(Control).GetMethod(If(down, "OnMouseDown", "OnMouseUp"), BindingFlags.Instance Or BindingFlags.NonPublic) _
-            .Invoke(b, {New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)})
+        Raise(b, If(down, "OnMouseDown", "OnMouseUp"), New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
     End Sub
 
     Private Shared Function DomeAz() As Integer

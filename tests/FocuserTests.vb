@@ -1,18 +1,12 @@
 ' The focuser jobs: Form1's FC button opens the focuser chosen in its list; each window is used
 ' as a user would, against the stand-ins (the mount's focus port, the AGF box on COM8 and the
 ' MoonLite-style focuser on COM9, both linked by socat).
-Imports System.Reflection
 Imports System.Threading
 Imports PrinoLia.My.MyProject
 
 Public Class FocuserTests
 
     Private Shared ReadOnly Net As String = If(Environment.GetEnvironmentVariable("PRINOLIA_TEST_NET"), "127.0.0")
-
-    ' Raises what a mouse or keyboard would (MouseDown/Up, KeyDown/Up, Click on a label).
-    Private Shared Sub Raise(target As Control, method As String, args As EventArgs)
-        GetType(Control).GetMethod(method, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(target, {args})
-    End Sub
 
     Private Shared Sub Press(key As Control, code As Keys)
         Raise(key, "OnKeyDown", New KeyEventArgs(code))

@@ -2,7 +2,6 @@
 ' against the stand-in mount: Form_RA_DEC (also under Save / Restore, Goto #1/#2 keys, Form_SEARCH
 ' and Form_Save_Restore), Form_Monitor, Form_TrackingRate, Form_Msg, Form_COM_PORTS, the two key
 ' help windows and the splash screen.
-Imports System.Reflection
 Imports PrinoLia.My.MyProject
 
 Public Class FormsTests
@@ -13,7 +12,7 @@ Public Class FormsTests
 
     <Fact>
     Public Sub RaDecButtonGetShowsTheMountPosition()
-        Connect()
+        ConnectMount()
         Dim ra = Place(-1, 30.5)
         Run(Sub()
                 Ctl(Of Button)(App.Form1, "ButtonRADEC").PerformClick()
@@ -28,7 +27,7 @@ Public Class FormsTests
 
     <Fact>
     Public Sub RaDecGotoSlewsTheMountThere()
-        Connect()
+        ConnectMount()
         Dim ra = Place(-1, 30)
         Dim minutes = (CInt(Math.Round(ra * 60)) + 6) Mod 1440
         Run(Sub()
@@ -50,7 +49,7 @@ Public Class FormsTests
     ''' <summary>A refused slew (target below the horizon) leaves RAtext empty: Save and Restore read that as failure.</summary>
     <Fact>
     Public Sub RaDecGotoRefusedLeavesRAtextEmpty()
-        Connect()
+        ConnectMount()
         Place(-1, 30)
         Run(Sub()
                 Ctl(Of Button)(App.Form1, "ButtonRADEC").PerformClick()
@@ -66,7 +65,7 @@ Public Class FormsTests
 
     <Fact>
     Public Sub MainWindowSaveThenRestoreReturnsToTheSavedPosition()
-        Connect()
+        ConnectMount()
         Dim ra = Place(-1, 30)
         Run(Sub()
                 Ctl(Of Button)(App.Form1, "SlewSave").PerformClick()
@@ -86,7 +85,7 @@ Public Class FormsTests
 
     <Fact>
     Public Sub MainWindowRestoreReportsARefusedSlew()
-        Connect()
+        ConnectMount()
         Place(-1, -80) ' below the horizon at the stand-in's latitude 45
         Run(Sub() Ctl(Of Button)(App.Form1, "SlewSave").PerformClick())
         Place(-1, 30)
@@ -100,7 +99,7 @@ Public Class FormsTests
 
     <Fact>
     Public Sub Keys1And2SaveAnd3AndGoto1Return()
-        Connect()
+        ConnectMount()
         Dim ra1 = Place(-1, 30)
         Run(Sub()
                 Key(Keys.D1)
@@ -124,7 +123,7 @@ Public Class FormsTests
 
     <Fact>
     Public Sub SearchSaveAndRestoreGoThroughRaDec()
-        Connect()
+        ConnectMount()
         Dim ra = Place(-1, 31)
         Run(Sub()
                 Ctl(Of Button)(App.Form1, "ButtonSearch").PerformClick()
@@ -143,7 +142,7 @@ Public Class FormsTests
 
     <Fact>
     Public Sub SaveRestoreListGotoGoesThroughRaDec()
-        Connect()
+        ConnectMount()
         Dim ra = Place(-1, 34)
         Run(Sub()
                 Ctl(Of ToolStripMenuItem)(App.Form1, "SaveRestoreRADECToolStripMenuItem").PerformClick()
@@ -165,7 +164,7 @@ Public Class FormsTests
 
     <Fact>
     Public Sub MonitorMenuShowsScopePositionAndKeepsItsSize()
-        Connect()
+        ConnectMount()
         Place(-1, 30)
         Run(Sub()
                 Ctl(Of ToolStripMenuItem)(App.Form1, "ScopePositionToolStripMenuItem").PerformClick()
@@ -183,7 +182,7 @@ Public Class FormsTests
     ''' <summary>Time to the meridian is rounded to whole minutes before it is split into hours and minutes.</summary>
     <Fact>
     Public Sub MonitorShowsFullHourToTheMeridian()
-        Connect()
+        ConnectMount()
         Place(-0.995, 30) ' 59.7 minutes east of the meridian
         Run(Sub()
                 Ctl(Of ToolStripMenuItem)(App.Form1, "ScopePositionToolStripMenuItem").PerformClick()
@@ -195,14 +194,14 @@ Public Class FormsTests
     ''' <summary>An open monitor says "Not connected" after a disconnect and is filled again by the next connect.</summary>
     <Fact>
     Public Sub MonitorIsUpdatedOnConnect()
-        Connect()
+        ConnectMount()
         Run(Sub()
                 Ctl(Of ToolStripMenuItem)(App.Form1, "ScopePositionToolStripMenuItem").PerformClick()
                 App.Form1.ButtonConnect.PerformClick()
                 Forms.Form_Monitor.ButtonUpdate.PerformClick()
                 Assert.Equal("Not connected", Forms.Form_Monitor.TextPos.Text)
             End Sub)
-        Connect()
+        ConnectMount()
         Run(Sub()
                 Assert.StartsWith("Ra: ", Forms.Form_Monitor.TextPos.Text)
                 Forms.Form_Monitor.Close()
@@ -215,7 +214,7 @@ Public Class FormsTests
 
     <Fact>
     Public Sub TrackingRateSetMakesTheMountDrift()
-        Connect()
+        ConnectMount()
         Place(-1, 30)
         Try
             Run(Sub()
@@ -270,7 +269,7 @@ Public Class FormsTests
     ''' <summary>The duration stop timer ends by showing Form_Msg; ticking "do not show" keeps it away until the next connect.</summary>
     <Fact>
     Public Sub StopTimerEndsWithMessageWindowUnlessTicked()
-        Connect()
+        ConnectMount()
         Try
             StartDurationTimer()
             Assert.True(WaitFor(Function() Forms.Form_Msg.Visible))
@@ -283,7 +282,7 @@ Public Class FormsTests
             Assert.True(WaitFor(Function() Not Forms.Form_ControlP.CheckBoxStopDur.Checked))
             Assert.False(Run(Function() Forms.Form_Msg.Visible))
             Run(Sub() App.Form1.ButtonConnect.PerformClick())
-            Connect()
+            ConnectMount()
             Assert.False(Run(Function() App.Form1.MsgDoNotShow))
         Finally
             Mount.TrackCode = 2 ' the timer stopped tracking
@@ -368,17 +367,6 @@ Public Class FormsTests
 
 #End Region
 
-    ''' <summary>Connects the mount through the "Network" entry of the main window, if not connected.</summary>
-    Private Sub Connect()
-        Run(Sub()
-                If App.Form1.SocketIsOpen Then Return
-                Dim ports = Ctl(Of ToolStripComboBox)(App.Form1, "ToolStripComboBoxCom")
-                ports.SelectedIndex = ports.Items.IndexOf("Network")
-                App.Form1.ButtonConnect.PerformClick()
-            End Sub)
-        Assert.True(Run(Function() App.Form1.SocketIsOpen), "mount not connected")
-    End Sub
-
     ''' <summary>Puts the stand-in mount, tracking, at an hour angle and Dec, as if moved by hand; returns its RA.</summary>
     Private Function Place(hourAngle As Double, dec As Double) As Double
         Dim ra = (Math.Round(MountModel.Norm360((Mount.Lst - hourAngle) * 15) / 15 * 36000) Mod 864000) / 36000
@@ -400,13 +388,9 @@ Public Class FormsTests
     ''' <summary>A key pressed and released on the main window's keyboard control (KB).</summary>
     Private Shared Sub Key(k As Keys)
         Dim kc = App.Form1.KeyControl
-        GetType(Control).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(kc, {New KeyEventArgs(k)})
-        GetType(Control).GetMethod("OnKeyUp", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(kc, {New KeyEventArgs(k)})
+        Raise(kc, "OnKeyDown", New KeyEventArgs(k))
+        Raise(kc, "OnKeyUp", New KeyEventArgs(k))
     End Sub
 
-    ''' <summary>A mouse click on a control that has no PerformClick (labels, forms).</summary>
-    Private Shared Sub Click(c As Control)
-        GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {EventArgs.Empty})
-    End Sub
 
 End Class

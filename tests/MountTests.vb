@@ -39,10 +39,6 @@ Public Class MountTests
         Assert.True(condition(), message)
     End Sub
 
-    Shared Sub Click(target As Control)
-        target.GetType().GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(target, {EventArgs.Empty})
-    End Sub
-
     Shared ReadOnly Property Status As String
         Get
             Return Ctl(Of ToolStripStatusLabel)(App.Form1, "StatusLabel").Text

@@ -1,12 +1,6 @@
-Imports System.Reflection
-
-''' <summary>What the settings, power box, stop timer and bridge tests share: a click on a control
-''' without PerformClick (labels, pictures), and the mount link through the main window.</summary>
+''' <summary>What the settings, power box, stop timer and bridge tests share: the mount link through
+''' the main window and the simulated sky.</summary>
 Friend Module SettingsJobsSupport
-
-    Sub Click(control As Control)
-        control.GetType().GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(control, {EventArgs.Empty})
-    End Sub
 
     ''' <summary>Connects the main window to the stand-in mount ("Network"), as a user would.</summary>
     Sub ConnectMount()
