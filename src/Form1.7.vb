@@ -468,6 +468,7 @@ Partial Public Class Form1
             ' Read blocks until data arrives. Bytes are appended until the reply ends in the
             ' terminator, so a reply split across packets is joined.
             NumBytesRead = networkStream.Read(MountRec, 0, MountRec.Length)
+            If NumBytesRead = 0 Then Throw New IO.IOException("Connection closed") ' a closed link ends the wait as a timeout does
             Resp = Resp & Encoding.ASCII.GetString(MountRec, 0, NumBytesRead)
         Loop Until Strings.Right(Resp, "1") = EndOfMsgChr
         ' Only the line feed is dropped. Callers still see a "#"-ended reply only if the mount

@@ -340,6 +340,7 @@ Module GetScopePos
                             End If
                             Do
                                 Form1.NumBytesRead = Form1.networkStream.Read(Form1.MountRec, 0, Form1.MountRec.Length)
+                                If Form1.NumBytesRead = 0 Then Throw New IO.IOException("Connection closed") ' a closed link ends the wait as a timeout does
                                 Resp &= System.Text.Encoding.ASCII.GetString(Form1.MountRec, 0, Form1.NumBytesRead)
                             Loop While (Right(Resp, 1) <> TermChar)
                             ' Only the line-feed terminator is removed. A "#" terminator stays in
@@ -364,6 +365,7 @@ Module GetScopePos
                             ' checked, so a reply split across reads keeps the loop reading.
                             Do
                                 Form1.NumBytesRead = Form1.networkStream.Read(Form1.MountRec, 0, Form1.MountRec.Length)
+                                If Form1.NumBytesRead = 0 Then Throw New IO.IOException("Connection closed") ' a closed link ends the wait as a timeout does
                                 Resp &= System.Text.Encoding.ASCII.GetString(Form1.MountRec, 0, Form1.NumBytesRead)
                             Loop While (Form1.NumBytesRead <> RespLen + If(Form1.CP4ip, 1, 0))
                             Resp = Resp.Replace(vbLf, "")

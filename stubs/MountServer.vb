@@ -38,7 +38,12 @@ Public Class MountServer
                 Dim cut As Integer = pending.LastIndexOf("#"c)
                 If cut < 0 Then Continue Do
                 For Each cmd In pending.Substring(0, cut).Split("#"c)
-                    Dim reply As String = Answer(cmd & "#")
+                    Dim reply As String
+                    Try
+                        reply = Answer(cmd & "#")
+                    Catch ex As FormatException 'a value it cannot read (":SC02/31/27#", ":Sr :GR#") is refused, not hung up on
+                        reply = "0"
+                    End Try
                     If reply IsNot Nothing Then Send(stream, If(Cp4, reply & vbLf, reply))
                 Next
                 pending = pending.Substring(cut + 1)

@@ -2,6 +2,13 @@ Imports System.Threading
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
+''' <summary>Each test begins from the program as it is after its start (App.Reset).</summary>
+Public MustInherit Class FromStart
+    Protected Sub New()
+        Reset()
+    End Sub
+End Class
+
 ''' <summary>
 ''' The program as My.MyApplication runs it: Form1 on its own UI thread with a message loop, its
 ''' settings pointed at the loopback stand-ins, which run in this process. Tests act on the UI
@@ -11,6 +18,9 @@ Friend Module App
 
     Private UiThread As Thread
     Private Main As PrinoLia.Form1
+    Private Console0 As IO.TextWriter
+    ''' <summary>The windows shown and the timers running once the program had started.</summary>
+    Private StartState As List(Of Object)
 
     ''' <summary>Loopback prefix of the stand-ins (PRINOLIA_TEST_NET, default 127.0.0): mount,
     ''' power box and focusers .1, NCO dome .2, AGF dome .3.</summary>
@@ -54,6 +64,56 @@ Friend Module App
         UiThread.IsBackground = True
         UiThread.Start()
         Assert.True(shown.Wait(60000), "Form1 did not show")
+        Console0 = Console.Out
+        StartState = CType(Main.Invoke(Function() ShownForms().Concat(Running()).ToList()), List(Of Object))
+    End Sub
+
+    Private Function ShownForms() As IEnumerable(Of Object)
+        Return Application.OpenForms.Cast(Of Form)().Where(Function(o) o.Visible).ToList()
+    End Function
+
+    Private Function Running() As IEnumerable(Of Object)
+        Return Application.OpenForms.Cast(Of Form)().SelectMany(
+            Function(o) o.GetType().GetFields(Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).
+                Where(Function(field) field.FieldType Is GetType(Windows.Forms.Timer)).
+                Select(Function(field) field.GetValue(o))).
+            Where(Function(t) t IsNot Nothing AndAlso CType(t, Windows.Forms.Timer).Enabled).ToList()
+    End Function
+
+    ''' <summary>
+    ''' Puts the program back as it is after its start, whatever ran before: the COM port 2,
+    ''' mount, dome, power box and focuser links closed through their own buttons, the address
+    ''' the mount is reached on, only the windows shown and the timers running then, the stand-in
+    ''' sky as it starts and Console.Out the runner's.
+    ''' </summary>
+    Sub Reset()
+        Dim f = Form1
+        Console.SetOut(Console0)
+        Run(Sub()
+                If Ctl(Of IO.Ports.SerialPort)(f, "SerialPort2").IsOpen Then Ctl(Of Button)(f, "ButtonConnect2").PerformClick()
+                Ctl(Of ToolStripMenuItem)(f, "ToolStripMenuItemRDadjust").Checked = False
+                Dim ports = Ctl(Of ToolStripComboBox)(f, "ToolStripComboBoxCom")
+                If f.IsConnected Then ports.SelectedItem = "ASCOM" : f.ButtonConnect.PerformClick()
+                If f.SerialPort1.IsOpen Then ports.SelectedItem = f.SerialPort1.PortName : f.ButtonConnect.PerformClick()
+                ports.SelectedItem = "Network"
+                If f.SocketIsOpen Then f.ButtonConnect.PerformClick()
+                f.APipAddress = Net & ".1"
+                f.APipPort = 7777
+                Dim dome = PrinoLia.My.MyProject.Forms.Form_Dome
+                dome.DisconnectDome()
+                dome.ConnectDSRport.Checked = False
+                If f.PwrBoxConnected Then PrinoLia.My.MyProject.Forms.Form_ControlP.ButtonPower.PerformClick()
+                For Each focuser In Application.OpenForms.Cast(Of Form)().Where(Function(o) TypeOf o Is PrinoLia.Form_FocusAGF Or TypeOf o Is PrinoLia.Form_FocusML).ToList()
+                    If Ctl(Of IO.Ports.SerialPort)(focuser, "SerialPort1").IsOpen Then Ctl(Of Button)(focuser, "ButtonConnect").PerformClick()
+                Next
+                For Each o In ShownForms().Except(StartState).ToList()
+                    CType(o, Form).Hide()
+                Next
+                For Each t In Running().Except(StartState).ToList()
+                    CType(t, Windows.Forms.Timer).Stop()
+                Next
+            End Sub)
+        ResetSky()
     End Sub
 
     ''' <summary>

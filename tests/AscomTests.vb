@@ -5,6 +5,7 @@
 Imports PrinoLia.My
 
 Public Class AscomTests
+    Inherits FromStart
 
     Private Shared ReadOnly Mount As MountModel = MountModel.Instance
 

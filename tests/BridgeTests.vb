@@ -4,6 +4,7 @@ Imports System.IO.Ports
 ' (a socat pty pair), relays them to the stand-in mount and writes the replies back.
 
 Public Class BridgeTests
+    Inherits FromStart
     Implements IClassFixture(Of BridgeTests.OtherProgram), IDisposable
 
     ''' <summary>The socat pty pair COM2 - COM12 and the other program's end of it.</summary>

@@ -2,6 +2,7 @@
 ' sight, against cases worked out by hand (radius 1000, distances in mm).
 
 Public Class DomeControlTests
+    Inherits FromStart
 
     Private Shared Function Azimuth(scopeAz As Double, scopeAlt As Double, Optional north As Double = 0, Optional west As Double = 0,
                                     Optional up As Double = 0, Optional otaRa As Double = 0, Optional otaDec As Double = 0,

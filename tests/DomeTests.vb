@@ -6,6 +6,7 @@ Imports System.Threading
 Imports PrinoLia
 
 Public Class DomeTests
+    Inherits FromStart
 
     Private Shared ReadOnly Net As String = If(Environment.GetEnvironmentVariable("PRINOLIA_TEST_NET"), "127.0.0")
 

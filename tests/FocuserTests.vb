@@ -5,6 +5,7 @@ Imports System.Threading
 Imports PrinoLia.My.MyProject
 
 Public Class FocuserTests
+    Inherits FromStart
 
     Private Shared ReadOnly Net As String = If(Environment.GetEnvironmentVariable("PRINOLIA_TEST_NET"), "127.0.0")
 

@@ -5,6 +5,7 @@
 Imports PrinoLia.My.MyProject
 
 Public Class FormsTests
+    Inherits FromStart
 
     ReadOnly Mount As MountModel = MountModel.Instance
 

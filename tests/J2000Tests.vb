@@ -5,6 +5,7 @@ Imports System.Globalization
 Imports System.Text.RegularExpressions
 
 Public Class J2000Tests
+    Inherits FromStart
 
     ''' <summary>
     ''' J2000 RA (hours) and Dec (degrees) precessed to the Julian date jd with the IAU 1976 angles

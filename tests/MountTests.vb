@@ -6,6 +6,7 @@ Imports PrinoLia.My.MyProject
 ' (JOBS.md 1-4, 10, 11, 18, 22-28, 32), and the reply reading they rest on (GetScopePos).
 
 Public Class MountTests
+    Inherits FromStart
 
     Shared ReadOnly Model As MountModel = MountModel.Instance
 
@@ -45,8 +46,10 @@ Public Class MountTests
         End Get
     End Property
 
-    ''' <summary>GetScopePos.SendReceiveAP; returns the reply it leaves in Resp.</summary>
+    ''' <summary>GetScopePos.SendReceiveAP, reset first as the program's callers do; returns the reply it leaves in Resp.</summary>
     Shared Function Send(command As String, waitResp As Boolean, respLen As Integer) As String
+        PrinoLia.GetScopePos.RespGood = True
+        PrinoLia.GetScopePos.Resp = ""
         PrinoLia.GetScopePos.SendReceiveAP(command, "test", waitResp, respLen)
         Return PrinoLia.GetScopePos.Resp
     End Function
@@ -482,6 +485,57 @@ Public Class MountTests
                 Forms.Form_TrackingRate.ButtonSet.PerformClick()
                 Forms.Form_TrackingRate.Hide()
             End Sub)
+    End Sub
+
+    ''' <summary>A mount that hangs up on a command ends each kind of wait (up to "#", a fixed
+    ''' length, Re-Cal's read) as a timeout does, instead of reading nothing for ever.</summary>
+    <Fact>
+    Public Sub AClosedConnectionEndsTheWaitAsATimeout()
+        Dim net = If(Environment.GetEnvironmentVariable("PRINOLIA_TEST_NET"), "127.0.0")
+        Dim listener As New System.Net.Sockets.TcpListener(System.Net.IPAddress.Parse(net & ".1"), 7790)
+        listener.Start()
+        Tasks.Task.Run(Sub()
+                           Try
+                               Do
+                                   Dim client = listener.AcceptTcpClient()
+                                   Tasks.Task.Run(Sub()
+                                                      Dim got = "", buf(99) As Byte, n As Integer
+                                                      Do
+                                                          n = client.GetStream().Read(buf, 0, buf.Length)
+                                                          got &= Text.Encoding.ASCII.GetString(buf, 0, n)
+                                                      Loop Until n = 0 Or {":GR#", ":SC", ":CMR#"}.Any(Function(c) got.Contains(c))
+                                                      client.Close()
+                                                  End Sub)
+                               Loop
+                           Catch ex As System.Net.Sockets.SocketException     ' stopped
+                           End Try
+                       End Sub)
+        Dim reconnect = Sub()
+                            Run(Sub()
+                                    If App.Form1.SocketIsOpen Then App.Form1.ButtonConnect.PerformClick()
+                                    Ctl(Of ToolStripComboBox)(App.Form1, "ToolStripComboBoxCom").SelectedItem = "Network"
+                                    App.Form1.APipPort = 7790
+                                    Forms.Form_ControlP.CheckBoxErrorMsgBox.Checked = False
+                                    App.Form1.ButtonConnect.PerformClick()
+                                    Assert.True(App.Form1.SocketIsOpen)
+                                End Sub)
+                        End Sub
+        Try
+            reconnect()
+            Assert.Equal("", Run(Function() Send(":GR#", True, 0)))
+            Assert.Equal("Timeout 3 sec. getting test", Status)
+            reconnect()
+            Assert.Equal("", Run(Function() Send(":SC01/01/27#", True, 66)))
+            Assert.Equal("Timeout 3 sec. getting test", Status)
+            reconnect()
+            Run(Sub()
+                    Forms.Form_SYNC.Show()
+                    Forms.Form_SYNC.ButtonReCal.PerformClick()
+                    Assert.Equal("No response to (Re-Cal)", Forms.Form_SYNC.ToolStripStatusLabel1.Text)
+                End Sub)
+        Finally
+            listener.Stop()
+        End Try
     End Sub
 
     Shared Cp4Started As Boolean

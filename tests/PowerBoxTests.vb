@@ -1,6 +1,7 @@
 ' Settings and Control tab 2: the relay power box (stand-in PowerBoxServer on <net>.1:30704).
 
 Public Class PowerBoxTests
+    Inherits FromStart
 
     ''' <summary>The colour in the middle of a relay light.</summary>
     Friend Shared Function Light(box As PictureBox) As Color

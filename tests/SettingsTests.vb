@@ -3,6 +3,7 @@ Imports Microsoft.Win32
 ' Settings and Control tabs 0, 1 and 5, and Help/About.
 
 Public Class SettingsTests
+    Inherits FromStart
 
     <Fact>
     Public Sub Tab0OptionsReachTheMainWindow()

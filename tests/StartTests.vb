@@ -1,6 +1,7 @@
 ' The program's start: Form1 as My.MyApplication creates it, and what Form1_Load sets up.
 
 Public Class StartTests
+    Inherits FromStart
 
     <Fact>
     Public Sub Form1LoadSetsUpTheMainWindow()

@@ -3,6 +3,7 @@
 ' shortened after the check box has set them, so their Tick handlers run within the test.
 
 Public Class StopTimerTests
+    Inherits FromStart
     Implements IDisposable
 
     Private ReadOnly Spoken As New IO.StringWriter
