@@ -37,10 +37,10 @@ Public Class AgfDomeServer
         If Dir <> 0 Then
             If travelled >= Distance Then
                 travelled = Distance
-                StartPos = Wrap(StartPos + Dir * travelled)
+                StartPos = MountModel.Norm360(StartPos + Dir * travelled)
                 Dir = 0
             Else
-                StartPos = Wrap(StartPos + Dir * travelled)
+                StartPos = MountModel.Norm360(StartPos + Dir * travelled)
                 Distance -= travelled
             End If
         End If
@@ -53,12 +53,6 @@ Public Class AgfDomeServer
         Distance = degrees
         MoveStart = DateTime.Now
     End Sub
-
-    Private Shared Function Wrap(pos As Double) As Double
-        pos = pos Mod 360
-        If pos < 0 Then pos += 360
-        Return pos
-    End Function
 
     Private Function PosText() As String
         Return Format(StartPos, "0.0")
@@ -134,7 +128,7 @@ Public Class AgfDomeServer
             Select Case c(0)
                 Case "S"c
                     Turn(0, 0)
-                    StartPos = Wrap(value)
+                    StartPos = MountModel.Norm360(value)
                     Return "Position set " & PosText()
                 Case "B"c
                     WheelBias = CInt(value)

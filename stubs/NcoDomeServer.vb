@@ -84,12 +84,12 @@ Public Class NcoDomeServer
             ElseIf GotoAz >= 0 Then
                 StartAz = GotoAz                ' a goto ends on its target, not a rounding below it
             Else
-                StartAz = Wrap(StartAz + Dir * travelled)
+                StartAz = MountModel.Norm360(StartAz + Dir * travelled)
             End If
             Dir = 0
             GotoAz = -1
         ElseIf Dir <> 0 Then
-            StartAz = Wrap(StartAz + Dir * travelled)
+            StartAz = MountModel.Norm360(StartAz + Dir * travelled)
             Distance -= travelled
         End If
         MoveStart = DateTime.Now
@@ -101,12 +101,6 @@ Public Class NcoDomeServer
         Distance = degrees
         MoveStart = DateTime.Now
     End Sub
-
-    Private Shared Function Wrap(az As Double) As Double
-        az = az Mod 360
-        If az < 0 Then az += 360
-        Return az
-    End Function
 
     Private Function AzText() As String
         If Not Known Then Return "-01"
@@ -137,8 +131,8 @@ Public Class NcoDomeServer
                 Dim target As Integer
                 If parts.Length < 2 OrElse Not Integer.TryParse(parts(1), target) Then Return "ERR " & command
                 If Not Known Then Return "Dome azimuth unknown, send INIT"
-                target = CInt(Wrap(target))
-                Dim cw As Double = Wrap(target - StartAz)
+                target = CInt(MountModel.Norm360(target))
+                Dim cw As Double = MountModel.Norm360(target - StartAz)
                 If cw <= 180 Then Turn(1, cw) Else Turn(-1, 360 - cw)
                 GotoAz = target
                 Return "OK " & Format(target, "000")
