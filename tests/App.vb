@@ -24,7 +24,7 @@ Friend Module App
 
     ''' <summary>Loopback prefix of the stand-ins (PRINOLIA_TEST_NET, default 127.0.0): mount,
     ''' power box and focusers .1, NCO dome .2, AGF dome .3.</summary>
-    ReadOnly Net As String = If(Environment.GetEnvironmentVariable("PRINOLIA_TEST_NET"), "127.0.0")
+    Friend ReadOnly Net As String = If(Environment.GetEnvironmentVariable("PRINOLIA_TEST_NET"), "127.0.0")
 
     ReadOnly Property Form1 As PrinoLia.Form1
         Get

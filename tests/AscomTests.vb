@@ -1,6 +1,6 @@
 ' The mount and a focuser through the ASCOM stand-ins (stubs/Ascom.vb): the Telescope stand-in
-' drives the process's one MountModel, which the TCP mount stand-in also serves, so each test
-' connects, checks, then disconnects and puts the port list back on "Network".
+' drives the process's one MountModel, which the TCP mount stand-in also serves; each test
+' connects and checks, and Reset (tests/App.vb) disconnects before the next.
 
 Imports PrinoLia.My
 
@@ -21,14 +21,6 @@ Public Class AscomTests
         Run(Sub() App.Form1.RadioButtonSideral.PerformClick())
     End Sub
 
-    Friend Shared Sub DisconnectAscom()
-        Run(Sub()
-                Dim f = App.Form1
-                If f.IsConnected Then f.ButtonConnect.PerformClick()
-                Ctl(Of ToolStripComboBox)(f, "ToolStripComboBoxCom").SelectedItem = "Network"
-            End Sub)
-    End Sub
-
     ''' <summary>Angle between the mount's position and an RA (hours) / Dec, in degrees.</summary>
     Private Shared Function Off(ra As Double, dec As Double) As Double
         Dim dRa As Double = Math.Abs(Mount.Ra - ra) * 15
@@ -38,71 +30,63 @@ Public Class AscomTests
 
     <Fact>
     Public Sub ChooseConnectAndDisconnectTheAscomMount()
-        Try
-            Run(Sub()
-                    Dim f = App.Form1
-                    MySettings.Default.DriverId = ""
-                    Ctl(Of ToolStripComboBox)(f, "ToolStripComboBoxCom").SelectedItem = "ASCOM"
-                    Assert.True(Ctl(Of Button)(f, "ButtonChoose").Visible)
-                    Ctl(Of Button)(f, "ButtonChoose").PerformClick()
-                    Assert.Equal("ASCOM.Simulator.Telescope", MySettings.Default.DriverId)
-                    f.ButtonConnect.PerformClick()
-                    Assert.True(f.IsConnected)
-                    Assert.Equal("Disconnect", f.ButtonConnect.Text)
-                    ' What the mount's text protocol alone offers stays off under ASCOM.
-                    Assert.False(Ctl(Of ToolStripMenuItem)(f, "MeridianOffsetButton").Enabled)
-                    Assert.False(Ctl(Of ToolStripMenuItem)(f, "GTOCP3TrackingRateButton").Enabled)
-                    Assert.False(PrinoLia.My.MyProject.Forms.Form_ControlP.ButtonDateTime.Enabled)
-                    ' Choose while connected only shows the driver in use.
-                    Ctl(Of Button)(f, "ButtonChoose").PerformClick()
-                    Assert.Equal("ASCOM.Simulator.Telescope", f.StatusLabel.Text)
-                    f.ButtonConnect.PerformClick()
-                    Assert.False(f.IsConnected)
-                    Assert.Equal("Connect", f.ButtonConnect.Text)
-                    Assert.True(Ctl(Of ToolStripMenuItem)(f, "MeridianOffsetButton").Enabled)
-                End Sub)
-        Finally
-            DisconnectAscom()
-        End Try
+        Run(Sub()
+                Dim f = App.Form1
+                MySettings.Default.DriverId = ""
+                Ctl(Of ToolStripComboBox)(f, "ToolStripComboBoxCom").SelectedItem = "ASCOM"
+                Assert.True(Ctl(Of Button)(f, "ButtonChoose").Visible)
+                Ctl(Of Button)(f, "ButtonChoose").PerformClick()
+                Assert.Equal("ASCOM.Simulator.Telescope", MySettings.Default.DriverId)
+                f.ButtonConnect.PerformClick()
+                Assert.True(f.IsConnected)
+                Assert.Equal("Disconnect", f.ButtonConnect.Text)
+                ' What the mount's text protocol alone offers stays off under ASCOM.
+                Assert.False(Ctl(Of ToolStripMenuItem)(f, "MeridianOffsetButton").Enabled)
+                Assert.False(Ctl(Of ToolStripMenuItem)(f, "GTOCP3TrackingRateButton").Enabled)
+                Assert.False(PrinoLia.My.MyProject.Forms.Form_ControlP.ButtonDateTime.Enabled)
+                ' Choose while connected only shows the driver in use.
+                Ctl(Of Button)(f, "ButtonChoose").PerformClick()
+                Assert.Equal("ASCOM.Simulator.Telescope", f.StatusLabel.Text)
+                f.ButtonConnect.PerformClick()
+                Assert.False(f.IsConnected)
+                Assert.Equal("Connect", f.ButtonConnect.Text)
+                Assert.True(Ctl(Of ToolStripMenuItem)(f, "MeridianOffsetButton").Enabled)
+            End Sub)
     End Sub
 
     <Fact>
     Public Sub MovesAtTheChosenRateStopAndTracking()
         ConnectAscom()
-        Try
-            ' Timed N for 1 s at 12x the 15"/s rate: Dec grows by 180".
-            Dim dec0 As Double = Mount.Dec
-            Run(Sub()
-                    Dim f = App.Form1
-                    Click(f.LabelSlewRate12)
-                    f.CheckBoxSlewTime.Checked = True
-                    f.NumericUpDownSlew.Value = 1000
-                    f.ButtonN.PerformClick()
-                End Sub)
-            Threading.Thread.Sleep(1600)
-            Assert.InRange((Mount.Dec - dec0) * 3600, 170, 200)
-            ' Held W at 64x, then Stop: RA shrinks and both axes stand still.
-            Dim ra0 As Double = Mount.Ra
-            Run(Sub()
-                    Dim f = App.Form1
-                    Click(f.LabelSlewRate64)
-                    f.CheckBoxSlewTime.Checked = False
-                    Hold(f.ButtonW, True)
-                End Sub)
-            Threading.Thread.Sleep(500)
-            Assert.Equal(-64 * 15 / 3600.0, Mount.AxisRate(0), 6)
-            Run(Sub() App.Form1.ButtonSlewStop.PerformClick())
-            Assert.Equal(0, Mount.AxisRate(0))
-            Assert.InRange((ra0 - Mount.Ra) * 15 * 3600, 64 * 15 * 0.4, 64 * 15 * 1.0)
-            Run(Sub() Hold(App.Form1.ButtonW, False))
-            ' Tracking off, then sidereal again.
-            Run(Sub() App.Form1.RadioButtonStop.PerformClick())
-            Assert.Equal(9, Mount.TrackCode)
-            Run(Sub() App.Form1.RadioButtonSideral.PerformClick())
-            Assert.Equal(2, Mount.TrackCode)
-        Finally
-            DisconnectAscom()
-        End Try
+        ' Timed N for 1 s at 12x the 15"/s rate: Dec grows by 180".
+        Dim dec0 As Double = Mount.Dec
+        Run(Sub()
+                Dim f = App.Form1
+                Click(f.LabelSlewRate12)
+                f.CheckBoxSlewTime.Checked = True
+                f.NumericUpDownSlew.Value = 1000
+                f.ButtonN.PerformClick()
+            End Sub)
+        Threading.Thread.Sleep(1600)
+        Assert.InRange((Mount.Dec - dec0) * 3600, 170, 200)
+        ' Held W at 64x, then Stop: RA shrinks and both axes stand still.
+        Dim ra0 As Double = Mount.Ra
+        Run(Sub()
+                Dim f = App.Form1
+                Click(f.LabelSlewRate64)
+                f.CheckBoxSlewTime.Checked = False
+                Hold(f.ButtonW, True)
+            End Sub)
+        Threading.Thread.Sleep(500)
+        Assert.Equal(-64 * 15 / 3600.0, Mount.AxisRate(0), 6)
+        Run(Sub() App.Form1.ButtonSlewStop.PerformClick())
+        Assert.Equal(0, Mount.AxisRate(0))
+        Assert.InRange((ra0 - Mount.Ra) * 15 * 3600, 64 * 15 * 0.4, 64 * 15 * 1.0)
+        Run(Sub() Hold(App.Form1.ButtonW, False))
+        ' Tracking off, then sidereal again.
+        Run(Sub() App.Form1.RadioButtonStop.PerformClick())
+        Assert.Equal(9, Mount.TrackCode)
+        Run(Sub() App.Form1.RadioButtonSideral.PerformClick())
+        Assert.Equal(2, Mount.TrackCode)
     End Sub
 
     <Fact>
@@ -150,7 +134,6 @@ Public Class AscomTests
                     a.Hide()
                 End Sub)
         Finally
-            DisconnectAscom()
             Run(Sub() MySettings.Default.DriverId = "")
         End Try
     End Sub
@@ -185,54 +168,49 @@ Public Class AscomTests
                     PrinoLia.My.MyProject.Forms.Form_AZ_EL.ButtonClearPark4.PerformClick()
                     PrinoLia.My.MyProject.Forms.Form_AZ_EL.Hide()
                 End Sub)
-            DisconnectAscom()
         End Try
     End Sub
 
     <Fact>
     Public Sub RaDecGetGotoAndReCalibrate()
         ConnectAscom()
-        Try
-            Dim ra, dec As Double
-            Run(Sub()
-                    Dim r = PrinoLia.My.MyProject.Forms.Form_RA_DEC
-                    r.Show()
-                    r.ButtonGetRD.PerformClick()
-                    Near(Mount.Ra * 15, 15 * (r.RAh.Value + r.RAm.Value / 60 + (r.RAs.Value + r.RAss.Value / 10) / 3600), 0.001)
-                    Near(Mount.Dec, If(r.DECplus.Checked, 1, -1) * (r.DECd.Value + r.DECm.Value / 60 + r.DECs.Value / 3600), 0.001)
-                    ' Goto 20 minutes of RA east and 5 degrees north of a whole degree.
-                    ra = (Math.Round(Mount.Ra * 60) + 20) Mod 1440 / 60
-                    dec = Math.Min(80, Math.Round(Mount.Dec) + 5)
-                    r.RAh.Value = Math.Floor(ra) : r.RAm.Value = Math.Round((ra - Math.Floor(ra)) * 60) : r.RAs.Value = 0 : r.RAss.Value = 0
-                    If dec < 0 Then r.DECminus.Checked = True Else r.DECplus.Checked = True
-                    r.DECd.Value = Math.Abs(dec) : r.DECm.Value = 0 : r.DECs.Value = 0
-                    r.ButtonGotoRD.PerformClick()
-                    Assert.Equal("Successful.", r.ToolStripStatusLabel.Text)
-                End Sub)
-            Assert.True(WaitFor(AddressOf SlewEnded, 40), "slew did not end")
-            Assert.InRange(Off(ra, dec), 0, 0.01)
-            ' Off by a timed move north, then Re-calibrate: the goto target is where it points.
-            Run(Sub()
-                    Dim f = App.Form1
-                    Click(f.LabelSlewRate12)
-                    f.CheckBoxSlewTime.Checked = True
-                    f.NumericUpDownSlew.Value = 1000
-                    f.ButtonN.PerformClick()
-                End Sub)
-            Threading.Thread.Sleep(1600)
-            Assert.InRange(Off(ra, dec), 0.04, 0.06)
-            Run(Sub()
-                    Dim s = PrinoLia.My.MyProject.Forms.Form_SYNC
-                    s.Show()
-                    s.ButtonReCal.PerformClick()
-                    Assert.Equal("ASCOM (Re-Cal)", s.ToolStripStatusLabel1.Text)
-                    s.Hide()
-                    PrinoLia.My.MyProject.Forms.Form_RA_DEC.Hide()
-                End Sub)
-            Assert.InRange(Off(ra, dec), 0, 0.002)
-        Finally
-            DisconnectAscom()
-        End Try
+        Dim ra, dec As Double
+        Run(Sub()
+                Dim r = PrinoLia.My.MyProject.Forms.Form_RA_DEC
+                r.Show()
+                r.ButtonGetRD.PerformClick()
+                Near(Mount.Ra * 15, 15 * (r.RAh.Value + r.RAm.Value / 60 + (r.RAs.Value + r.RAss.Value / 10) / 3600), 0.001)
+                Near(Mount.Dec, If(r.DECplus.Checked, 1, -1) * (r.DECd.Value + r.DECm.Value / 60 + r.DECs.Value / 3600), 0.001)
+                ' Goto 20 minutes of RA east and 5 degrees north of a whole degree.
+                ra = (Math.Round(Mount.Ra * 60) + 20) Mod 1440 / 60
+                dec = Math.Min(80, Math.Round(Mount.Dec) + 5)
+                r.RAh.Value = Math.Floor(ra) : r.RAm.Value = Math.Round((ra - Math.Floor(ra)) * 60) : r.RAs.Value = 0 : r.RAss.Value = 0
+                If dec < 0 Then r.DECminus.Checked = True Else r.DECplus.Checked = True
+                r.DECd.Value = Math.Abs(dec) : r.DECm.Value = 0 : r.DECs.Value = 0
+                r.ButtonGotoRD.PerformClick()
+                Assert.Equal("Successful.", r.ToolStripStatusLabel.Text)
+            End Sub)
+        Assert.True(WaitFor(AddressOf SlewEnded, 40), "slew did not end")
+        Assert.InRange(Off(ra, dec), 0, 0.01)
+        ' Off by a timed move north, then Re-calibrate: the goto target is where it points.
+        Run(Sub()
+                Dim f = App.Form1
+                Click(f.LabelSlewRate12)
+                f.CheckBoxSlewTime.Checked = True
+                f.NumericUpDownSlew.Value = 1000
+                f.ButtonN.PerformClick()
+            End Sub)
+        Threading.Thread.Sleep(1600)
+        Assert.InRange(Off(ra, dec), 0.04, 0.06)
+        Run(Sub()
+                Dim s = PrinoLia.My.MyProject.Forms.Form_SYNC
+                s.Show()
+                s.ButtonReCal.PerformClick()
+                Assert.Equal("ASCOM (Re-Cal)", s.ToolStripStatusLabel1.Text)
+                s.Hide()
+                PrinoLia.My.MyProject.Forms.Form_RA_DEC.Hide()
+            End Sub)
+        Assert.InRange(Off(ra, dec), 0, 0.002)
     End Sub
 
     Private Shared Function SlewEnded() As Boolean

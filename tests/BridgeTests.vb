@@ -36,7 +36,6 @@ Public Class BridgeTests
 
     Public Sub New(link As OtherProgram)
         Other = link.Port
-        ResetSky()
         ConnectMount()
         Run(Sub()
                 Dim com2 = Ctl(Of ComboBox)(App.Form1, "ComboBoxCom2")
@@ -46,14 +45,11 @@ Public Class BridgeTests
             End Sub)
     End Sub
 
+    ''' <summary>Port 2 is closed before the fixture ends the pty pair under it; the rest is Reset's.</summary>
     Public Sub Dispose() Implements IDisposable.Dispose
         Run(Sub()
-                Dim j2000 = Ctl(Of ToolStripMenuItem)(App.Form1, "ToolStripMenuItemRDadjust")
-                If j2000.Checked Then j2000.PerformClick()
                 If Ctl(Of SerialPort)(App.Form1, "SerialPort2").IsOpen Then Ctl(Of Button)(App.Form1, "ButtonConnect2").PerformClick()
             End Sub)
-        DisconnectMount()
-        ResetSky()
     End Sub
 
     ''' <summary>Writes as the other program and reads the reply up to its last character.</summary>

@@ -8,8 +8,6 @@ Imports PrinoLia
 Public Class DomeTests
     Inherits FromStart
 
-    Private Shared ReadOnly Net As String = If(Environment.GetEnvironmentVariable("PRINOLIA_TEST_NET"), "127.0.0")
-
     ' Default form instances belong to the UI thread: call these inside Run only.
     Private Shared Function Dome() As Form_Dome
         Return PrinoLia.My.MyProject.Forms.Form_Dome
@@ -54,16 +52,6 @@ Public Class DomeTests
                 If Dome().SocketIsOpen Then Dome().ButtonDomeConnect.PerformClick()
                 Assert.Equal("Connect", Dome().ButtonDomeConnect.Text)
             End Sub)
-    End Sub
-
-    ''' <summary>Puts the stand-in mount at once on an Alt/Az (a sync of its model).</summary>
-    Private Shared Sub PointMount(az As Double, alt As Double)
-        Dim m = MountModel.Instance
-        Dim ha, dec As Double
-        MountModel.AltAzToHaDec(alt, az, m.Latitude, ha, dec)
-        m.TargetRa = MountModel.Norm360(m.Lst * 15 - ha) / 15
-        m.TargetDec = dec
-        m.SyncToTarget()
     End Sub
 
     ''' <summary>A mouse press or release on a button, as the jog buttons need.</summary>
@@ -162,7 +150,7 @@ Public Class DomeTests
 
     <Fact>
     Public Sub DomeFollowsTheMountCalcSyncGotoStopJogTrackParkAndTest()
-        PointMount(10.3, 40)
+        PointAt(40, 10.3)
         OpenDome(0)
         ConnectNcoAtHome()
         Run(Sub()
@@ -251,7 +239,7 @@ Public Class DomeTests
     Public Sub AgfSerialAndNetworkCommandsMovesAndDebugPort()
         Link("COM6", Net & ".3", 7777)
         Link("COM7", Net & ".3", 7778)
-        PointMount(120.3, 40)
+        PointAt(40, 120.3)
         OpenDome(1)
         Run(Sub()
                 Dim d = Dome()
@@ -423,7 +411,7 @@ Public Class DomeTests
         Const DSR = &H100, CTS = &H20
         IO.File.WriteAllText(lines, CStr(CTS))
         Link("COM10", Net & ".3", 7778)
-        PointMount(30.3, 40)
+        PointAt(40, 30.3)
         OpenDome(0)
         ConnectNcoAtHome()
         Run(Sub()
@@ -452,7 +440,7 @@ Public Class DomeTests
 
     <Fact>
     Public Sub AutoDomeTrackAtStartupConnectsMountAndNcoDomeAndTracks()
-        PointMount(40.3, 40)
+        PointAt(40, 40.3)
         OpenDome(0)
         Run(Sub()
                 Dim f = App.Form1

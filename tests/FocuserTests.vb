@@ -7,8 +7,6 @@ Imports PrinoLia.My.MyProject
 Public Class FocuserTests
     Inherits FromStart
 
-    Private Shared ReadOnly Net As String = If(Environment.GetEnvironmentVariable("PRINOLIA_TEST_NET"), "127.0.0")
-
     Private Shared Sub Press(key As Control, code As Keys)
         Raise(key, "OnKeyDown", New KeyEventArgs(code))
         Raise(key, "OnKeyUp", New KeyEventArgs(code))
@@ -27,12 +25,8 @@ Public Class FocuserTests
     <Fact>
     Public Sub MountFocusPortMovesTimedHeldAndHome()
         Dim model = MountModel.Instance
-        Dim connected = Run(Function() App.Form1.SocketIsOpen)
+        ConnectMount()
         Run(Sub()
-                If Not App.Form1.SocketIsOpen Then
-                    SelectPort(Ctl(Of ToolStripComboBox)(App.Form1, "ToolStripComboBoxCom"), "Network")
-                    App.Form1.ButtonConnect.PerformClick()
-                End If
                 OpenFocuser(0)
                 Dim f = Forms.Form_FOCUS
                 Assert.True(f.Visible)
@@ -96,7 +90,6 @@ Public Class FocuserTests
                 Raise(f.LabelKeyHelp, "OnClick", EventArgs.Empty)
                 f.ButtonClose.PerformClick()
                 Assert.False(f.Visible)
-                If Not connected Then App.Form1.ButtonConnect.PerformClick()
             End Sub)
     End Sub
 

@@ -271,23 +271,19 @@ Public Class FormsTests
     <Fact>
     Public Sub StopTimerEndsWithMessageWindowUnlessTicked()
         ConnectMount()
-        Try
-            StartDurationTimer()
-            Assert.True(WaitFor(Function() Forms.Form_Msg.Visible))
-            Run(Sub()
-                    Assert.Equal("Tracking stopped by duration timer", Forms.Form_Msg.TextBoxMsg.Text)
-                    Forms.Form_Msg.CheckBoxDoNotShow.Checked = True
-                    Forms.Form_Msg.ButtonOK.PerformClick()
-                End Sub)
-            StartDurationTimer()
-            Assert.True(WaitFor(Function() Not Forms.Form_ControlP.CheckBoxStopDur.Checked))
-            Assert.False(Run(Function() Forms.Form_Msg.Visible))
-            Run(Sub() App.Form1.ButtonConnect.PerformClick())
-            ConnectMount()
-            Assert.False(Run(Function() App.Form1.MsgDoNotShow))
-        Finally
-            Mount.TrackCode = 2 ' the timer stopped tracking
-        End Try
+        StartDurationTimer()
+        Assert.True(WaitFor(Function() Forms.Form_Msg.Visible))
+        Run(Sub()
+                Assert.Equal("Tracking stopped by duration timer", Forms.Form_Msg.TextBoxMsg.Text)
+                Forms.Form_Msg.CheckBoxDoNotShow.Checked = True
+                Forms.Form_Msg.ButtonOK.PerformClick()
+            End Sub)
+        StartDurationTimer()
+        Assert.True(WaitFor(Function() Not Forms.Form_ControlP.CheckBoxStopDur.Checked))
+        Assert.False(Run(Function() Forms.Form_Msg.Visible))
+        Run(Sub() App.Form1.ButtonConnect.PerformClick())
+        ConnectMount()
+        Assert.False(Run(Function() App.Form1.MsgDoNotShow))
     End Sub
 
     ''' <summary>Ticks the duration stop on Settings tab 2 at its shortest (1 minute), then shortens the wait.</summary>

@@ -131,7 +131,6 @@ Public Class J2000Tests
                     Ctl(Of ToolStripMenuItem)(f, "ToolStripMenuItemRDadjust").Checked = False
                     If Ctl(Of Button)(f, "ButtonConnect2").Text = "Disconnect 2" Then Ctl(Of Button)(f, "ButtonConnect2").PerformClick()
                 End Sub)
-            AscomTests.DisconnectAscom()
             client.Close()
             pair.Kill()
         End Try

@@ -10,18 +10,12 @@ Public Class MountTests
 
     Shared ReadOnly Model As MountModel = MountModel.Instance
 
-    ''' <summary>Connects Form1 to the stand-in over "Network" (127.0.N.1:7777) unless it is.</summary>
+    ''' <summary>Connects Form1 to the stand-in over "Network" (ConnectMount), error boxes off.</summary>
     Shared Sub Connect()
+        ConnectMount()
         Run(Sub()
-                Dim f = App.Form1
-                Dim button = Ctl(Of Button)(f, "ButtonConnect")
-                If button.Text = "Connect" Then
-                    Ctl(Of ToolStripComboBox)(f, "ToolStripComboBoxCom").SelectedItem = "Network"
-                    f.APipPort = 7777
-                    button.PerformClick()
-                End If
                 Forms.Form_ControlP.CheckBoxErrorMsgBox.Checked = False
-                Assert.Equal("Disconnect", button.Text)
+                Assert.Equal("Disconnect", Ctl(Of Button)(App.Form1, "ButtonConnect").Text)
             End Sub)
     End Sub
 
@@ -491,7 +485,6 @@ Public Class MountTests
     ''' length, Re-Cal's read) as a timeout does, instead of reading nothing for ever.</summary>
     <Fact>
     Public Sub AClosedConnectionEndsTheWaitAsATimeout()
-        Dim net = If(Environment.GetEnvironmentVariable("PRINOLIA_TEST_NET"), "127.0.0")
         Dim listener As New System.Net.Sockets.TcpListener(System.Net.IPAddress.Parse(net & ".1"), 7790)
         listener.Start()
         Tasks.Task.Run(Sub()
@@ -542,61 +535,52 @@ Public Class MountTests
 
     <Fact>
     Public Sub Cp4PortFramingWorksForTheMountWindows()
-        Dim net = If(Environment.GetEnvironmentVariable("PRINOLIA_TEST_NET"), "127.0.0")
         If Not Cp4Started Then MountServer.Start(net & ".1", 23) : Cp4Started = True
         Connect()
-        Try
-            Run(Sub()
-                    Dim f = App.Form1
-                    Ctl(Of Button)(f, "ButtonConnect").PerformClick()
-                    f.APipPort = 23
-                    Ctl(Of Button)(f, "ButtonConnect").PerformClick()
-                    Assert.Equal("Servo controller version VCP4-P02-01 CP4 GOS", Status)
-                    ' Text replies: the line feed is dropped, the "#" stays.
-                    PrinoLia.GetScopePos.GetScopeRaDec()
-                    Assert.Matches("^\d\d:\d\d:\d\d\.\d#$", f.AP_RA)
-                    Assert.Equal(If(Model.PierWest, "West", "East"), f.TelescopeSide)
-                    Forms.Form_GOS.Show()
-                    Forms.Form_GOS.ButtonRefresh.PerformClick()
-                    Assert.Equal(17, Forms.Form_GOS.LabelGOS.Text.Length)
-                    Assert.Equal("Normal", Forms.Form_GOS.TextBoxL2.Text)
-                    Forms.Form_GOS.Hide()
-                    ' One-character replies ("1" LF): Alt/Az slew, meridian delay, date and time.
-                    Dim a = Forms.Form_AZ_EL
-                    a.Show()
-                    a.ButtonGetRD.PerformClick()
-                    a.ALd.Value += 1
-                    a.ButtonGotoRD.PerformClick()
-                    Assert.Equal("Successful.", a.ToolStripStatusLabel.Text)
-                    a.Hide()
-                    Dim m = Forms.Form_Meridian
-                    m.Show()
-                    m.MerEast.Checked = True : m.MDh.Value = 0 : m.MDm.Value = 10
-                    m.ButtonSetMD.PerformClick()
-                    Assert.Equal("Successful.", m.ToolStripStatusLabel.Text)
-                    m.ButtonClear.PerformClick()
-                    Assert.Equal("Clear successful.", m.ToolStripStatusLabel.Text)
-                    m.Hide()
-                    Dim d = Forms.Form_DATE_TIME
-                    d.Show()
-                    d.ButtonCurDateTime.PerformClick()
-                    d.ButtonSetDate.PerformClick()
-                    Assert.Equal("Successful.", d.ToolStripStatusLabel1.Text)
-                    d.ButtonSetTime.PerformClick()
-                    Assert.Equal("Successful.", d.ToolStripStatusLabel1.Text)
-                    d.Hide()
-                End Sub)
-        Finally
-            Run(Sub()
-                    Ctl(Of Button)(App.Form1, "ButtonConnect").PerformClick()
-                    App.Form1.APipPort = 7777
-                End Sub)
-        End Try
+        Run(Sub()
+                Dim f = App.Form1
+                Ctl(Of Button)(f, "ButtonConnect").PerformClick()
+                f.APipPort = 23
+                Ctl(Of Button)(f, "ButtonConnect").PerformClick()
+                Assert.Equal("Servo controller version VCP4-P02-01 CP4 GOS", Status)
+                ' Text replies: the line feed is dropped, the "#" stays.
+                PrinoLia.GetScopePos.GetScopeRaDec()
+                Assert.Matches("^\d\d:\d\d:\d\d\.\d#$", f.AP_RA)
+                Assert.Equal(If(Model.PierWest, "West", "East"), f.TelescopeSide)
+                Forms.Form_GOS.Show()
+                Forms.Form_GOS.ButtonRefresh.PerformClick()
+                Assert.Equal(17, Forms.Form_GOS.LabelGOS.Text.Length)
+                Assert.Equal("Normal", Forms.Form_GOS.TextBoxL2.Text)
+                Forms.Form_GOS.Hide()
+                ' One-character replies ("1" LF): Alt/Az slew, meridian delay, date and time.
+                Dim a = Forms.Form_AZ_EL
+                a.Show()
+                a.ButtonGetRD.PerformClick()
+                a.ALd.Value += 1
+                a.ButtonGotoRD.PerformClick()
+                Assert.Equal("Successful.", a.ToolStripStatusLabel.Text)
+                a.Hide()
+                Dim m = Forms.Form_Meridian
+                m.Show()
+                m.MerEast.Checked = True : m.MDh.Value = 0 : m.MDm.Value = 10
+                m.ButtonSetMD.PerformClick()
+                Assert.Equal("Successful.", m.ToolStripStatusLabel.Text)
+                m.ButtonClear.PerformClick()
+                Assert.Equal("Clear successful.", m.ToolStripStatusLabel.Text)
+                m.Hide()
+                Dim d = Forms.Form_DATE_TIME
+                d.Show()
+                d.ButtonCurDateTime.PerformClick()
+                d.ButtonSetDate.PerformClick()
+                Assert.Equal("Successful.", d.ToolStripStatusLabel1.Text)
+                d.ButtonSetTime.PerformClick()
+                Assert.Equal("Successful.", d.ToolStripStatusLabel1.Text)
+                d.Hide()
+            End Sub)
     End Sub
 
     <Fact>
     Public Sub SerialPortConnectsAndMoves()
-        Dim net = If(Environment.GetEnvironmentVariable("PRINOLIA_TEST_NET"), "127.0.0")
         Assert.NotNull(App.Form1) 'starts the stand-ins the link joins
         Link("COM5", net & ".1", 7777)
         Run(Sub()

@@ -1,4 +1,4 @@
-''' <summary>What the settings, power box, stop timer and bridge tests share: the mount link through
+''' <summary>What several test classes share: the mount link through
 ''' the main window and the simulated sky.</summary>
 Friend Module SettingsJobsSupport
 

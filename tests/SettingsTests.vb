@@ -8,66 +8,61 @@ Public Class SettingsTests
     <Fact>
     Public Sub Tab0OptionsReachTheMainWindow()
         Dim said As New IO.StringWriter
-        Dim console0 = Console.Out
         Console.SetOut(said)
-        Try
-            Run(Sub()
-                    Dim f = App.Form1
-                    Dim p = PrinoLia.My.MyProject.Forms.Form_ControlP
-                    p.Show()
-                    p.TabControlP.SelectedIndex = 0
-                    p.CheckBoxAlwaysOnTop.Checked = True
-                    Assert.True(f.TopMost)
-                    Assert.True(PrinoLia.My.MyProject.Forms.Form_Dome.TopMost)
-                    Assert.Equal("All windows set to Top", p.TextBoxAlwaysOnTop.Text)
-                    p.CheckBoxAlwaysOnTop.Checked = False
-                    Assert.False(f.TopMost)
+        Run(Sub()
+                Dim f = App.Form1
+                Dim p = PrinoLia.My.MyProject.Forms.Form_ControlP
+                p.Show()
+                p.TabControlP.SelectedIndex = 0
+                p.CheckBoxAlwaysOnTop.Checked = True
+                Assert.True(f.TopMost)
+                Assert.True(PrinoLia.My.MyProject.Forms.Form_Dome.TopMost)
+                Assert.Equal("All windows set to Top", p.TextBoxAlwaysOnTop.Text)
+                p.CheckBoxAlwaysOnTop.Checked = False
+                Assert.False(f.TopMost)
 
-                    Dim hover = f.ActiveColor
-                    f.ActiveColor = Color.Red
-                    p.ButtonResetMouseHoverColor.PerformClick()
-                    Assert.Equal(PrinoLia.My.Settings.ActiveColorDefault, f.ActiveColor)
-                    f.ActiveColor = hover
+                Dim hover = f.ActiveColor
+                f.ActiveColor = Color.Red
+                p.ButtonResetMouseHoverColor.PerformClick()
+                Assert.Equal(PrinoLia.My.Settings.ActiveColorDefault, f.ActiveColor)
+                f.ActiveColor = hover
 
-                    p.CheckBoxErrorMsgBox.Checked = Not p.CheckBoxErrorMsgBox.Checked
-                    Assert.Equal(p.CheckBoxErrorMsgBox.Checked, f.ErrorMsgBox)
-                    p.CheckBoxErrorMsgBox.Checked = False
-                    Assert.False(f.ErrorMsgBox)
-                    Assert.Equal("Popup error box disabled", p.TextBoxErrorMsgBox.Text)
-                    p.CheckBoxDebugLogging.Checked = True
-                    Assert.Equal("Debug logging enabled", p.TextBoxDebugLogging.Text)
-                    p.CheckBoxDebugLogging.Checked = False
-                    p.CheckBoxDelay1stCommand.Checked = True
-                    Assert.Equal("1st command to mount delayed", p.TextBoxDelay1stCommand.Text)
-                    p.CheckBoxDelay1stCommand.Checked = False
-                    p.CheckBoxTimedBeep.Checked = True
-                    Assert.True(f.Ding)
-                    p.CheckBoxTimedBeep.Checked = False
-                    Assert.False(f.Ding)
+                p.CheckBoxErrorMsgBox.Checked = Not p.CheckBoxErrorMsgBox.Checked
+                Assert.Equal(p.CheckBoxErrorMsgBox.Checked, f.ErrorMsgBox)
+                p.CheckBoxErrorMsgBox.Checked = False
+                Assert.False(f.ErrorMsgBox)
+                Assert.Equal("Popup error box disabled", p.TextBoxErrorMsgBox.Text)
+                p.CheckBoxDebugLogging.Checked = True
+                Assert.Equal("Debug logging enabled", p.TextBoxDebugLogging.Text)
+                p.CheckBoxDebugLogging.Checked = False
+                p.CheckBoxDelay1stCommand.Checked = True
+                Assert.Equal("1st command to mount delayed", p.TextBoxDelay1stCommand.Text)
+                p.CheckBoxDelay1stCommand.Checked = False
+                p.CheckBoxTimedBeep.Checked = True
+                Assert.True(f.Ding)
+                p.CheckBoxTimedBeep.Checked = False
+                Assert.False(f.Ding)
 
-                    ' Stopping and starting tracking on connect exclude each other.
-                    p.CheckBoxStopOnConnect.Checked = True
-                    p.CheckBoxStartTrackingOnConnect.Checked = True
-                    Assert.False(p.CheckBoxStopOnConnect.Checked)
-                    Assert.False(f.StopOnConnect)
-                    Assert.True(f.StartOnConnect)
-                    p.CheckBoxStartTrackingOnConnect.Checked = False
-                    p.CheckBoxStopOnPark.Checked = True
-                    Assert.True(f.StopOnPark)
-                    p.CheckBoxStopOnPark.Checked = False
-                    p.CheckBoxSetMOonConnect.Checked = True
-                    Assert.True(f.SetMeridianOffsetOnConnect)
-                    p.CheckBoxSetMOonConnect.Checked = False
+                ' Stopping and starting tracking on connect exclude each other.
+                p.CheckBoxStopOnConnect.Checked = True
+                p.CheckBoxStartTrackingOnConnect.Checked = True
+                Assert.False(p.CheckBoxStopOnConnect.Checked)
+                Assert.False(f.StopOnConnect)
+                Assert.True(f.StartOnConnect)
+                p.CheckBoxStartTrackingOnConnect.Checked = False
+                p.CheckBoxStopOnPark.Checked = True
+                Assert.True(f.StopOnPark)
+                p.CheckBoxStopOnPark.Checked = False
+                p.CheckBoxSetMOonConnect.Checked = True
+                Assert.True(f.SetMeridianOffsetOnConnect)
+                p.CheckBoxSetMOonConnect.Checked = False
 
-                    p.ComboBoxSpeakRate.SelectedItem = p.ComboBoxSpeakRate.Items(p.ComboBoxSpeakRate.Items.Count - 1)
-                    p.ButtonDefaultLogsFolder.PerformClick()
-                    Assert.Equal(My.Computer.FileSystem.SpecialDirectories.MyDocuments, f.LogsFolder)
-                End Sub)
-            Dim rate = Run(Function() CStr(PrinoLia.My.MyProject.Forms.Form_ControlP.ComboBoxSpeakRate.SelectedItem))
-            Assert.Contains("[speech rate " & rate & "] Speak rate set to " & rate, said.ToString())
-        Finally
-            Console.SetOut(console0)
-        End Try
+                p.ComboBoxSpeakRate.SelectedItem = p.ComboBoxSpeakRate.Items(p.ComboBoxSpeakRate.Items.Count - 1)
+                p.ButtonDefaultLogsFolder.PerformClick()
+                Assert.Equal(My.Computer.FileSystem.SpecialDirectories.MyDocuments, f.LogsFolder)
+            End Sub)
+        Dim rate = Run(Function() CStr(PrinoLia.My.MyProject.Forms.Form_ControlP.ComboBoxSpeakRate.SelectedItem))
+        Assert.Contains("[speech rate " & rate & "] Speak rate set to " & rate, said.ToString())
     End Sub
 
     <Fact>
@@ -162,9 +157,7 @@ Public Class SettingsTests
 
     <Fact>
     Public Sub CP4GetIpAsksTheMountAndFillPutsItInTheAddressBox()
-        Dim net = If(Environment.GetEnvironmentVariable("PRINOLIA_TEST_NET"), "127.0.0")
         MountServer.Start(net & ".6", 23)
-        DisconnectMount()
         Dim address = Run(Function() PrinoLia.My.MyProject.Forms.Form_ControlP.APip.Text)
         Run(Sub()
                 Dim p = PrinoLia.My.MyProject.Forms.Form_ControlP

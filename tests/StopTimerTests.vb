@@ -4,20 +4,11 @@
 
 Public Class StopTimerTests
     Inherits FromStart
-    Implements IDisposable
 
     Private ReadOnly Spoken As New IO.StringWriter
-    Private ReadOnly Console0 As IO.TextWriter = Console.Out
 
     Public Sub New()
-        ResetSky()
         Console.SetOut(Spoken)
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Console.SetOut(Console0)
-        DisconnectMount()
-        ResetSky()
     End Sub
 
     <Fact>
