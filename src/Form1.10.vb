@@ -34,9 +34,9 @@ Partial Public Class Form1
         InData2 = InData2 + SerialPort2.ReadExisting
         InBuf2Len = InData2.Length
         If InBuf2Len = 0 Then Exit Sub
-        ' This only matches when the buffer holds nothing but ACK. The reply is "A", and the ACK
+        ' This matches when the buffer starts with ACK. The reply is "A", and the ACK
         ' is removed so it is not parsed as a command.
-        If InData2 = ChrW(6) Then
+        If Microsoft.VisualBasic.Left(InData2, 1) = ChrW(6) Then
             LogScope("Rec2 < ", Color.DarkViolet, "<ACK>")
             SerialPort2.Write("A")
             LogScope("Sent2 > ", Color.DarkMagenta, "A")
@@ -175,8 +175,16 @@ Partial Public Class Form1
                                     LogScope("Sent2 J2000 > ", Color.DarkMagenta, CType(AP_RSP2_RA, String))
                                     J2000IgnoreDEC = True
                                 Case ":GD"
-                                    ' A :GD that does not follow a :GR gets no reply in J2000
-                                    ' mode.
+                                    ' A :GD that does not follow a :GR reads RA and DEC from the
+                                    ' mount and converts them first.
+                                    If Not J2000IgnoreDEC Then
+                                        SendReceiveAP(":GR#", QStatus, True, RespCode)
+                                        JDadjust.RaIn = Rsp
+                                        SendReceiveAP(":GD#", QStatus, True, RespCode)
+                                        JDadjust.DecIn = Rsp
+                                        JDadjust.RaDecToJ2000()
+                                        J2000IgnoreDEC = True
+                                    End If
                                     If J2000IgnoreDEC Then
                                         AP_RSP2_DEC = JDadjust.NewDEC + "#"
                                         SerialPort2.Write(AP_RSP2_DEC)
@@ -222,18 +230,19 @@ Partial Public Class Form1
         Form_COM_PORTS.ListBox1.Items.Clear()
         SerialPortNameList.Clear()
         ' The selections are restored by index after the rebuild. If the port list changes order
-        ' or length, they point at whatever port is now at that position.
+        ' or length, they point at whatever port is now at that position, and an index past the
+        ' end of a shorter list is not restored.
         Dim CurrentIndexC As Integer = ToolStripComboBoxCom.SelectedIndex
         Dim CurrentIndexR As Integer = ComboBoxCom2.SelectedIndex
         Dim CurrentIndexA As Integer = Form_Dome.ComboBoxAGF.SelectedIndex
         Dim CurrentIndexD As Integer = Form_Dome.ComboboxAGFdsrCom.SelectedIndex
         Dim CurrentIndexG As Integer = Form_Dome.ComboBoxAGFdebugCom.SelectedIndex
         BuildSerialPortComboBox()
-        ToolStripComboBoxCom.SelectedIndex = CurrentIndexC
-        ComboBoxCom2.SelectedIndex = CurrentIndexR
-        Form_Dome.ComboBoxAGF.SelectedIndex = CurrentIndexA
-        Form_Dome.ComboboxAGFdsrCom.SelectedIndex = CurrentIndexD
-        Form_Dome.ComboBoxAGFdebugCom.SelectedIndex = CurrentIndexG
+        If CurrentIndexC < ToolStripComboBoxCom.Items.Count Then ToolStripComboBoxCom.SelectedIndex = CurrentIndexC
+        If CurrentIndexR < ComboBoxCom2.Items.Count Then ComboBoxCom2.SelectedIndex = CurrentIndexR
+        If CurrentIndexA < Form_Dome.ComboBoxAGF.Items.Count Then Form_Dome.ComboBoxAGF.SelectedIndex = CurrentIndexA
+        If CurrentIndexD < Form_Dome.ComboboxAGFdsrCom.Items.Count Then Form_Dome.ComboboxAGFdsrCom.SelectedIndex = CurrentIndexD
+        If CurrentIndexG < Form_Dome.ComboBoxAGFdebugCom.Items.Count Then Form_Dome.ComboBoxAGFdebugCom.SelectedIndex = CurrentIndexG
         For i = 0 To SerialPortNameList.Count - 1
             Form_COM_PORTS.ListBox1.Items.Add(SerialPortNameList(i))
         Next
@@ -332,6 +341,7 @@ Partial Public Class Form1
                 command = ":RS2#"
                 comment = "1200x"
         End Select
+        If command = "" Then Exit Sub
         SendReceiveAP(command, "Slew Rate", False, 0)
         StatusLabel.Text = "Slew rate set to " & comment
     End Sub

@@ -70,6 +70,8 @@ Public Class BridgeTests
     <Fact>
     Public Sub CommandsAreRelayedToTheMountAndRepliesWrittenBack()
         Assert.Equal("A", Ask(ChrW(6), "A"))
+        ' An ACK that arrives with a command: both are answered.
+        Assert.Equal("AWest#", Ask(ChrW(6) & ":pS#", "#"))
         Dim ra = Ask(":GR#", "#")
         Assert.Equal(MountModel.Instance.Ra, Hours(ra), 2)
         Assert.Equal("West#", Ask(":pS#", "#"))
@@ -96,6 +98,8 @@ Public Class BridgeTests
         ' :GR answers the mount's position in J2000, and the :GD after it the matching Dec.
         Dim raJ2000 = Hours(Ask(":GR#", "#"))
         Assert.InRange(Math.Abs(MountModel.Instance.Ra - raJ2000) * 60, 0.2, 3)
+        Assert.Matches("^[+-]\d\d\*\d\d:\d\d#$", Ask(":GD#", "#"))
+        ' A :GD with no :GR before it is answered too.
         Assert.Matches("^[+-]\d\d\*\d\d:\d\d#$", Ask(":GD#", "#"))
     End Sub
 
