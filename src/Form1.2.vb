@@ -50,12 +50,12 @@ Partial Public Class Form1
                 My.Settings.Upgrade()
             End If
 
-            ' The totals add up every screen's bounds. For example, two 1920x1080 monitors give
-            ' 3840 by 2160. These totals are the limits used to pull the main window back on
-            ' screen further down.
+            ' The width adds up every screen's width, and the height is the lowest bottom edge of
+            ' any screen. For example, two 1920x1080 monitors side by side give 3840 by 1080.
+            ' These totals are the limits used to pull the main window back on screen further down.
             For Each screen As Screen In System.Windows.Forms.Screen.AllScreens
                 ScreenWidth += screen.Bounds.Width
-                ScreenHeight += screen.Bounds.Height
+                ScreenHeight = Max(ScreenHeight, screen.Bounds.Bottom)
             Next
 
             Form_ControlP.ComboBoxSpeakRate.SelectedIndex = My.Settings.SpeakRate
