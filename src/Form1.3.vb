@@ -141,7 +141,8 @@ Partial Public Class Form1
         End If
         ' This compares the text numerically, so "0.00" also counts as zero. The check runs even
         ' when startup was skipped.
-        If Form_Dome.MaskedTextBoxDegSec.Text = 0 And Form_Dome.TabControl1.SelectedIndex = 1 Then Talker.Speak("Warning, dome rate is set to zero.")
+        Dim DomeRate As Double
+        If Double.TryParse(Form_Dome.MaskedTextBoxDegSec.Text, DomeRate) AndAlso DomeRate = 0 And Form_Dome.TabControl1.SelectedIndex = 1 Then Talker.Speak("Warning, dome rate is set to zero.")
 
         'Notice of meridian offset, need to use after CP3 connection is made
         If CP3 And MeridianOffset <> "00:00:00.0#" And Form_ControlP.CheckBoxSetMOonConnect.Checked Then Talker.Speak("Meridian offset has been set.")
@@ -223,7 +224,7 @@ Partial Public Class Form1
                 If COM.GetPropertyValue("Status") <> "OK" Then Index = 0
 
                 If Index > 0 Then
-                    Index2 = InStr(COMname, ")", CompareMethod.Binary)
+                    Index2 = InStr(Index, COMname, ")", CompareMethod.Binary)
                     ' The port name is taken from between "(" and ")", and the device name from
                     ' before the space that precedes "(". For example, "USB Serial Port (COM3)"
                     ' gives Index 17 and Index2 22, so the entry is "COM3     USB Serial Port".
@@ -322,6 +323,7 @@ Partial Public Class Form1
                     GTOCP3TrackingRateButton.Enabled = False
 
                 Catch ex As Exception
+                    If Not AscomConnect AndAlso driver IsNot Nothing Then driver.Dispose() : driver = Nothing
                     UpdateStatusLine("Connect error: '" & ex.Message & "'", Color.DarkRed)
                 End Try
 
@@ -393,6 +395,7 @@ Partial Public Class Form1
                     SetConnect()
 
                 Catch ex As Exception
+                    If Not SocketIsOpen AndAlso tcpClient IsNot Nothing Then tcpClient.Close()
                     UpdateStatusLine("Connect network error: '" & ex.Message & "'", Color.DarkRed)
                 End Try
 
