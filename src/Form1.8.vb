@@ -430,6 +430,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub ComboBoxCom2_MouseHover(ByVal sender As Object, ByVal e As EventArgs) Handles ComboBoxCom2.MouseHover
+        If ComboBoxCom2.SelectedIndex < 0 Then Exit Sub
         ToolTip1.SetToolTip(ComboBoxCom2, ComboBoxCom2.Items(ComboBoxCom2.SelectedIndex))
     End Sub
 
