@@ -133,19 +133,24 @@ Partial Public Class Form_ControlP
     ''' </summary>
     Private Sub ButtonAddRemoveStartup_Click(sender As System.Object, e As System.EventArgs) Handles ButtonAddRemoveStartup.Click
         Dim s1 As String = Form1.Path + "\PrinoLia.exe"
-        Dim reg_key As RegistryKey
+        Dim reg_key As RegistryKey = Nothing
         Dim reg_value As String = ""
-        reg_key = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", True)
-        reg_value = CStr(reg_key.GetValue("AP Mini Control"))
-        If reg_value = "" Then
-            ' The path is stored as it is, without quotes around it.
-            reg_key.SetValue("AP Mini Control", s1)
-            TextBoxAddRemoveStartup.Text = "AP Mini added to startup"
-        Else
-            reg_key.DeleteValue("AP Mini Control")
-            TextBoxAddRemoveStartup.Text = "AP Mini removed from startup"
-        End If
-        reg_key.Close()
+        Try
+            reg_key = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", True)
+            reg_value = CStr(reg_key.GetValue("AP Mini Control"))
+            If reg_value = "" Then
+                ' The path is stored as it is, without quotes around it.
+                reg_key.SetValue("AP Mini Control", s1)
+                TextBoxAddRemoveStartup.Text = "AP Mini added to startup"
+            Else
+                reg_key.DeleteValue("AP Mini Control")
+                TextBoxAddRemoveStartup.Text = "AP Mini removed from startup"
+            End If
+        Catch ex As Exception
+            TextBoxAddRemoveStartup.Text = ex.Message
+        Finally
+            If reg_key IsNot Nothing Then reg_key.Close()
+        End Try
     End Sub
 
     Private Sub CheckBoxAlwaysOnTop_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles CheckBoxAlwaysOnTop.CheckedChanged
