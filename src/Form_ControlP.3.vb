@@ -191,13 +191,16 @@ Partial Public Class Form_ControlP
             Dim Hours As Integer
             Dim Mins As Integer
             Dim Temp As String = TextBoxStopDur.Text
-            ' TextBoxStopDur is read by position: chars 1-2 are hours and chars 4-5 are minutes.
-            ' For example, "02:30" gives 150 minutes. Non-numeric text makes CInt throw here.
+            ' TextBoxStopDur is read as hours and minutes split at the colon.
+            ' For example, "02:30" gives 150 minutes. Text that does not parse unchecks the box.
+            Dim Parts As String() = Temp.Split(":"c)
+            If Parts.Length < 2 OrElse Not Integer.TryParse(Parts(0), Hours) OrElse Not Integer.TryParse(Parts(1), Mins) Then
+                CheckBoxStopDur.Checked = False
+                Exit Sub
+            End If
             Dim Msg As String = "Tracking duration timer set to " & Mid(Temp, 1, 2) & " hours " & Mid(Temp, 4, 2) & " minutes"
             Form1.LogScope("Status = ", Color.Black, Msg)
             Form1.UpdateStatusLine("Tracking duration timer enabled", Color.Black)
-            Hours = CInt(Mid(TextBoxStopDur.Text, 1, 2))
-            Mins = CInt(Mid(TextBoxStopDur.Text, 4, 2))
             ' StopDurCnt is in minutes, matching the "Minutes remaining" tooltip.
             Form1.StopDurCnt = Hours * 60 + Mins
             LabelCnt.Text = CStr(Form1.StopDurCnt)
@@ -385,6 +388,7 @@ Partial Public Class Form_ControlP
 
         Catch ex As Exception
             PwrBoxConnected = False
+            If tcpClient IsNot Nothing Then tcpClient.Close()
             Form1.LogScope("PwrBox Error: ", Color.DarkRed, ex.Message)
             TextBoxPwrBox.Text = "Error connecting, see log"
         End Try
@@ -490,11 +494,12 @@ Partial Public Class Form_ControlP
                 byteCount = networkStream.Read(buff, 0, buff.Length)
             Loop While networkStream.DataAvailable
 
-            ' The box's reply is taken as relay state only when byte 0 is 19 (status) or 27 (set).
+            ' The box's reply is taken as relay state only when at least two bytes were read and
+            ' byte 0 is 19 (status) or 27 (set).
             ' Bits 0 to 2 of byte 1 map to relays 1 to 3, least significant first. For example,
             ' byte 1 = 5 means relays 1 and 3 are on and relay 2 is off. Any other reply leaves
             ' relays() as it was.
-            If buff(0) = 19 Or buff(0) = 27 Then 'relay status (19) or set relays (27) response
+            If byteCount >= 2 AndAlso (buff(0) = 19 Or buff(0) = 27) Then 'relay status (19) or set relays (27) response
                 Dim BuffByte(0) As Byte
                 BuffByte(0) = buff(1)
                 Dim TempBits As New BitArray(BuffByte)
