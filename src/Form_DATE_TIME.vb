@@ -105,11 +105,16 @@ Public Class Form_DATE_TIME
             If Rsp = "" Then
                 ToolStripStatusLabel1.Text = "No response"
             Else
-                ' Fixed positions of HH:MM:SS; "21:05:09#" gives 21, 5, 9. Nothing catches a
-                ' non-numeric field here.
-                TimeHour.Value = Mid(Rsp, 1, 2)
-                TimeMinute.Value = Mid(Rsp, 4, 2)
-                TimeSecond.Value = Mid(Rsp, 7, 2)
+                ' Fixed positions of HH:MM:SS; "21:05:09#" gives 21, 5, 9. A short, non-numeric
+                ' or out-of-range field is reported by the Catch.
+                Try
+                    TimeHour.Value = Mid(Rsp, 1, 2)
+                    TimeMinute.Value = Mid(Rsp, 4, 2)
+                    TimeSecond.Value = Mid(Rsp, 7, 2)
+                Catch ex As Exception
+                    Form1.LogScope("Error < ", Color.Black, Rsp)
+                    ToolStripStatusLabel1.Text = "Time error from mount " + Rsp
+                End Try
             End If
         Else
             ToolStripStatusLabel1.Text = "Not connected"
