@@ -38,10 +38,10 @@ Partial Public Class Form_Dome
                     ' address, which becomes RemoteIP.
                     receivebuffer = udpClient.Receive(ep)
                     'get response from remote device
-                    DataReceived = System.Text.Encoding.ASCII.GetString(receivebuffer)
-                    RemoteIP = ep.Address.ToString()
+                    Dim replyText As String = System.Text.Encoding.ASCII.GetString(receivebuffer)
+                    Dim replyIP As String = ep.Address.ToString()
 
-                    UDPWorker.ReportProgress(0, DataReceived)
+                    UDPWorker.ReportProgress(0, New String() {replyText, replyIP})
                 Catch ex As Exception
                     ' Closing udpClient from the UI thread makes Receive throw. Active is already
                     ' False by then, so that shutdown is not reported as an error.
@@ -59,13 +59,18 @@ Partial Public Class Form_Dome
     End Sub
 
     ''' <summary>
-    ''' Runs on the UI thread and reads the shared DataReceived, RemoteIP and ReceiveEx fields. The
-    ''' first report ends the search: Active is cleared and the client closed, so later replies are
-    ''' not shown.
+    ''' Runs on the UI thread. The reply and its address come with the report, and ReceiveEx is read
+    ''' from the shared field. The first report ends the search: Active is cleared and the client
+    ''' closed, so later replies are not shown.
     ''' </summary>
     Private Sub UDPWorker_ProgressChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ProgressChangedEventArgs) Handles UDPWorker.ProgressChanged
 
         If ReceiveEx = "" Then
+            Dim reply As String() = TryCast(e.UserState, String())
+            If reply IsNot Nothing Then
+                DataReceived = reply(0)
+                RemoteIP = reply(1)
+            End If
             LabelRemoteIP.Text = RemoteIP
             UpdateStatusLine(DataReceived + "  IP " + RemoteIP, Color.Black)
             ButtonDomeConnect.Enabled = True
@@ -139,12 +144,18 @@ Partial Public Class Form_Dome
                     TimeEnd = Microsoft.VisualBasic.DateAndTime.Timer
                     SendCommand(":Qw#")       'Guide move west stop
                     TimerDomeMoveAGF.Enabled = False
-                    ' DateAndTime.Timer counts seconds since midnight, so this is the elapsed time
-                    ' within one day.
+                    ' DateAndTime.Timer counts seconds since midnight, so a move across midnight
+                    ' adds a day.
                     TimeOfMove = TimeEnd - TimeStart
+                    If TimeOfMove < 0 Then TimeOfMove += 86400
                     ' The box value is divided by 100 to get degrees per second. For "250" held
                     ' for 2.0 s: 2.5 * 2.0 = 5.00°.
-                    DegOfMove = CDbl(MaskedTextBoxDegSec.Text) / 100 * TimeOfMove
+                    Dim DegSec As Double
+                    If Not Double.TryParse(MaskedTextBoxDegSec.Text, DegSec) Then
+                        UpdateStatusLine("Degrees per second not valid: " + MaskedTextBoxDegSec.Text, Color.DarkRed)
+                        Exit Sub
+                    End If
+                    DegOfMove = DegSec / 100 * TimeOfMove
                     If GetScopePos.RespGood Then
                         UpdateStatusLine("Move stopped " + Format(DegOfMove, "0.00") + "° CCW for " + Format(TimeOfMove, "0.000") + " seconds", Color.Black)
                         ' CCW subtracts the moved degrees from the position saved at MouseDown,
@@ -195,7 +206,13 @@ Partial Public Class Form_Dome
                     SendCommand(":Qe#")       'Guide move east stop
                     TimerDomeMoveAGF.Enabled = False
                     TimeOfMove = TimeEnd - TimeStart
-                    DegOfMove = CDbl(MaskedTextBoxDegSec.Text) / 100 * TimeOfMove
+                    If TimeOfMove < 0 Then TimeOfMove += 86400
+                    Dim DegSec As Double
+                    If Not Double.TryParse(MaskedTextBoxDegSec.Text, DegSec) Then
+                        UpdateStatusLine("Degrees per second not valid: " + MaskedTextBoxDegSec.Text, Color.DarkRed)
+                        Exit Sub
+                    End If
+                    DegOfMove = DegSec / 100 * TimeOfMove
                     If GetScopePos.RespGood Then
                         UpdateStatusLine("Move stopped " + Format(DegOfMove, "0.00") + "° CW for " + Format(TimeOfMove, "0.000") + " seconds", Color.Black)
                         UpdateDomePicAGF(DomeStartPosAGF + DegOfMove)
@@ -425,6 +442,7 @@ Partial Public Class Form_Dome
                 ' The read buffer is the 4-byte array returned by GetBytes("HELP"), so the reply
                 ' is collected four bytes per Read and appended until the loop exits.
                 num_Bytes = networkStream.Read(senBytes, 0, senBytes.Length)
+                If num_Bytes = 0 Then Throw New Exception("Connection closed before end of help text")
                 HelpResponse += Encoding.ASCII.GetString(senBytes, 0, num_Bytes)
                 ' The loop ends only when nothing more is waiting on the stream and the text so
                 ' far ends in Chr(3). A Chr(3) that arrives while more data is pending does not
