@@ -70,10 +70,11 @@ Partial Public Class Form_Dome
                 Lat = Form1.TelescopeLat
             End If
             If Lat.Length >= 9 Then
-                ' Only characters 2-3 (degrees), 5-6 (minutes) and 8-9 (seconds) are read, and
-                ' character 1 is skipped. Example: "+45*30:00" gives 45.5. Strings shorter than 9
+                ' Characters 2-3 (degrees), 5-6 (minutes) and 8-9 (seconds) are read, and a "-"
+                ' in character 1 makes the result negative. Example: "+45*30:00" gives 45.5. Strings shorter than 9
                 ' characters stop the calculation.
                 R = CDbl(Mid(Lat, 2, 2)) + CDbl(Mid(Lat, 5, 2)) / 60 + CDbl(Mid(Lat, 8, 2)) / 3600
+                If Mid(Lat, 1, 1) = "-" Then R = -R
             Else
                 UpdateStatusLine("Cannot get latitude from scope " & Form1.TelescopeLat, Color.DarkRed)
                 Exit Sub
@@ -219,6 +220,7 @@ Partial Public Class Form_Dome
             LogDebug("DomeCurAz = " & DomeCurAz)
         End If
 
+        DomeCalcGood = False
         CalcDomePos()
 
         TrackDotCount += 1
@@ -233,12 +235,15 @@ Partial Public Class Form_Dome
         End Select
 
 
+        If DomeCalcGood = False Then Exit Sub
+
         If DomeCalcAz <> TrackBarDome.Value Then
             ' With a sync step above 1 the dome only moves when it is off by at least that many
             ' degrees. Example: step 5, dome 100, calc 103 means no move. With 0 or 1 any
             ' difference moves the dome.
             If DegSync > 1 Then
                 TotalOffset = Math.Abs(DomeCalcAz - TrackBarDome.Value)
+                If TotalOffset > 180 Then TotalOffset = 360 - TotalOffset
                 If TotalOffset >= DegSync Then
 
                     TrackBarDome.Value = DomeCalcAz
@@ -571,6 +576,7 @@ Partial Public Class Form_Dome
 
             Catch ex As Exception
 
+                If Not SocketIsOpen AndAlso tcpClient IsNot Nothing Then tcpClient.Close()
                 UpdateStatusLine("Connect error: '" & ex.Message & "'", Color.DarkRed)
 
             End Try
@@ -688,9 +694,12 @@ TidyUp:
         Dim Tdiff As Single
         TimeEnd = Microsoft.VisualBasic.DateAndTime.Timer
         Tdiff = TimeEnd - TimeStart
+        If Tdiff < 0 Then Tdiff += 86400
         ' The rate text divided by 100 is degrees per second, and the move so far is that rate
         ' times the elapsed seconds. Example: 250 gives 2.5°/s, so 4 s is 10°.
-        DegOfMove = MaskedTextBoxDegSec.Text / 100 * Tdiff
+        Dim DegSec As Double
+        If Not Double.TryParse(MaskedTextBoxDegSec.Text, DegSec) Then Exit Sub
+        DegOfMove = DegSec / 100 * Tdiff
 
         If DomeDirectionAGF = 1 Then
             UpdateDomePicAGF(DomeStartPosAGF + DegOfMove)
