@@ -60,6 +60,7 @@ Public Class Form_FOCUS
             ' Cancels the end of any timed outward move so it cannot stop this move or overwrite
             ' its count.
             TimerO.Enabled = False
+            TimerProgO.Enabled = False
             ' Example: 1000 ms gives 1000 / 500 - 1 = 1 remaining progress tick.
             ProgI = (FocusTime / TimerProgI.Interval) - 1
             TimerProgI.Enabled = True
@@ -75,6 +76,7 @@ Public Class Form_FOCUS
             TimerO.Interval = FocusTime
             TimerO.Enabled = True
             TimerI.Enabled = False
+            TimerProgI.Enabled = False
             ProgO = (FocusTime / TimerProgO.Interval) - 1
             TimerProgO.Enabled = True
         End If

@@ -42,6 +42,15 @@ Public Class FocuserTests
         Run(Sub() Forms.Form_FOCUS.ButtonFocusRestore.PerformClick())
         Assert.True(WaitFor(Function() Forms.Form_FOCUS.TextBoxFocusCount.Text = "0"))
         Assert.InRange(model.FocusPosition - start, -2, 2)
+        ' A timed In started during a longer timed Out: the count ends at the In alone.
+        Run(Sub()
+                Forms.Form_FOCUS.NumericUpDownFocus.Value = 2000
+                Forms.Form_FOCUS.ButtonFocusOut.PerformClick()
+                Forms.Form_FOCUS.NumericUpDownFocus.Value = 500
+                Forms.Form_FOCUS.ButtonFocusIn.PerformClick()
+            End Sub)
+        Thread.Sleep(2500)
+        Run(Sub() Assert.Equal("-500  In", Forms.Form_FOCUS.TextBoxFocusCount.Text))
         Run(Sub()
                 Forms.Form_FOCUS.NumericUpDownFocus.Value = 5000
                 Forms.Form_FOCUS.ButtonFocusIn.PerformClick()
