@@ -103,6 +103,7 @@ Public Class Form_FocusAGF
 
         ' A selected item is needed. The port name is its first six characters trimmed, e.g.
         ' "COM12 (USB)" gives "COM12".
+        On Error GoTo L0
         ComPort = Trim(Strings.Left(ToolStripComboBoxCom.Items(ToolStripComboBoxCom.SelectedIndex), 6))
         Cmd = ""
         If Not SerialPort1.IsOpen Then   ' Com port is not open
@@ -451,7 +452,10 @@ L0:
         If CheckBoxFocusTime.Checked Then
             ' A running timed Out is stopped first. Its count correction is skipped and the new
             ' move starts from the current InOutCount.
-            If TimerO.Enabled Then AGF_Command("StopF")
+            If TimerO.Enabled Then
+                AGF_Command("StopF")
+                TimerProgO.Enabled = False
+            End If
             FocusTime = Convert.ToInt32(NumericUpDownFocus.Value)
             ' The counter is milliseconds of motor run time, negative for net In. From 0, a 1000
             ' ms In ends at -1000.
@@ -488,7 +492,10 @@ L0:
 
     Private Sub ButtonOut_Click(sender As System.Object, e As System.EventArgs) Handles ButtonOut.Click
         If CheckBoxFocusTime.Checked Then
-            If TimerI.Enabled Then AGF_Command("StopF")
+            If TimerI.Enabled Then
+                AGF_Command("StopF")
+                TimerProgI.Enabled = False
+            End If
             FocusTime = Convert.ToInt32(NumericUpDownFocus.Value)
             IOrealCount = InOutCount + FocusTime          ' expected focus count in hand box
             If FocusTime < 10000 Then
@@ -572,7 +579,10 @@ L0:
     ''' </summary>
     Private Sub ButtonIn2_Click(sender As System.Object, e As System.EventArgs) Handles ButtonIn2.Click
         If CheckBoxfocusTime2.Checked Then
-            If TimerO2.Enabled Then AGF_Command("StopF2")
+            If TimerO2.Enabled Then
+                AGF_Command("StopF2")
+                TimerProgO2.Enabled = False
+            End If
             FocusTime2 = Convert.ToInt32(NumericUpDownFocus2.Value)
             IOrealCount2 = InOutCount2 - FocusTime2                 ' expected focus count in hand box
             If FocusTime2 < 10000 Then
@@ -789,6 +799,13 @@ L0:
     Private Sub KeyControl_LostFocus(sender As Object, e As System.EventArgs) Handles KeyControl.LostFocus
         KeyControl.BackColor = System.Drawing.Color.Transparent
         LabelKey.Visible = False
+        If KeyHeld Then
+            If Not CheckBoxFocusTime.Checked AndAlso TimerProgI.Enabled AndAlso Not TimerHomeI.Enabled Then ProgIend()
+            If Not CheckBoxFocusTime.Checked AndAlso TimerProgO.Enabled AndAlso Not TimerHomeO.Enabled Then ProgOend()
+            If Not CheckBoxfocusTime2.Checked AndAlso TimerProgI2.Enabled AndAlso Not TimerHomeI2.Enabled Then ProgIend2()
+            If Not CheckBoxfocusTime2.Checked AndAlso TimerProgO2.Enabled AndAlso Not TimerHomeO2.Enabled Then ProgOend2()
+            KeyHeld = False
+        End If
     End Sub
 
     Dim KeyHeld As Boolean = False
