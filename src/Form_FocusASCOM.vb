@@ -38,6 +38,7 @@ Public Class Form_FocusASCOM
             Try
                 ' Connect always builds a new Focuser from DriverID, replacing the unconnected one
                 ' made at load.
+                If driver IsNot Nothing Then driver.Dispose()
                 driver = New Focuser(DriverID)
                 driver.Connected = True
                 ' Now get some dynamic info from the focuser and display it
@@ -142,6 +143,8 @@ Public Class Form_FocusASCOM
     Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         SaveFocusSettings()
         If IsConnected Then driver.Connected = False
+        If driver IsNot Nothing Then driver.Dispose()
+        driver = Nothing
     End Sub
 
     ''' <summary>
@@ -162,6 +165,11 @@ Public Class Form_FocusASCOM
     End Sub
 
     Private Sub ButtonProp_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonProp.Click
+        ' A connected driver is kept; otherwise one is made for the chosen id.
+        If Not IsConnected Then
+            If driver IsNot Nothing Then driver.Dispose()
+            driver = New Focuser(DriverID)
+        End If
         driver.SetupDialog()
     End Sub
 
@@ -239,6 +247,7 @@ Public Class Form_FocusASCOM
     Private Sub ButtonFocusSet_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonFocusSet.Click
         ' The mask accepts up to 99999, so the entry is clamped to MaxStep before moving, and the
         ' box is rewritten to show the real target.
+        If Not IsNumeric(TextBoxPos.Text) Then Exit Sub
         If CDbl(TextBoxPos.Text) > MaxStep Then TextBoxPos.Text = Format(MaxStep, "00000")
         FocusPos = CInt(TextBoxPos.Text)
         driver.Move(FocusPos)
@@ -252,10 +261,11 @@ Public Class Form_FocusASCOM
 
     Private Sub ButtonStepInc_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonStepInc.Click
         ' A step of 2000 plus 500 gives 2500, capped at 10000, the designer Maximum of the
-        ' step-size control. Writing Value back raises ValueChanged, which sets MoveMultiplyer
-        ' again.
+        ' step-size control, and at the lower Maximum set from MaxStep on connect. Writing Value
+        ' back raises ValueChanged, which sets MoveMultiplyer again.
         MoveMultiplyer = MoveMultiplyer + IncDecSize
         If MoveMultiplyer > 10000 Then MoveMultiplyer = 10000
+        If MoveMultiplyer > NumericUpDownMoveSize.Maximum Then MoveMultiplyer = CInt(NumericUpDownMoveSize.Maximum)
         NumericUpDownMoveSize.Value = MoveMultiplyer
     End Sub
 
@@ -329,6 +339,7 @@ Public Class Form_FocusASCOM
     Private Sub KeyControl_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles KeyControl.KeyUp
         Dim KeyCodeStr As String = ""
         KeyCodeStr = CStr(CInt(e.KeyCode))
+        If KeyCodeStr = "18" Then IgnoreKey = False
 
         If IgnoreKey = False Then
             'stop slew if Slew time checkbox not checked
