@@ -91,6 +91,7 @@ Public Class Form_FocusML
         Dim a As Single
         Dim b As Single
         SendCmdResp(":GT#")
+        If Rsp = "" Then Exit Sub
         ' The reply is hex in half-degree units, for example "2C" = 44, which is 22.0°C and
         ' 71.6°F.
         a = Format(CInt("&H" & Rsp), "0") * 0.5
@@ -117,6 +118,7 @@ Public Class Form_FocusML
     Private Sub GetRedLedBacklight_Click(sender As System.Object, e As System.EventArgs) Handles GetRedLedBacklight.Click
         Dim i As Integer
         SendCmdResp(":GB#")
+        If Rsp = "" Then Exit Sub
         i = Format(CInt("&H" & Rsp), "0")
         TextBox1.SelectedText = "Current RED Led Backlight value " & i & vbCrLf
     End Sub
@@ -145,15 +147,16 @@ Public Class Form_FocusML
 
         TabNum = TabControl1.SelectedIndex
         ' Only the first six characters of the list entry, trimmed, are used as the port name, for
-        ' example "COM3" from a longer label.
+        ' example "COM3" from a longer label. With no entry selected the error is logged.
+        On Error GoTo Err
         s = Trim(Strings.Left(ToolStripComboBoxCom.Items.Item(ToolStripComboBoxCom.SelectedIndex), 6))
 
         If SerialPort1.IsOpen = False Then
             SerialPort1.PortName = s
             TextBox1.SelectedText = "Opening " & SerialPort1.PortName & vbCrLf
             Application.DoEvents()
-            ' The error handler is armed only on the connect path. An error here or in any of the
-            ' PerformClick queries below logs the message and leaves the rest of the setup undone.
+            ' An error here or in any of the PerformClick queries below logs the message and leaves
+            ' the rest of the setup undone.
             On Error GoTo Err
             SerialPort1.Open()
 
@@ -217,13 +220,14 @@ Err:
         Dim NewRsp As String
 
         NewRsp = ""
+        Rsp = ""
         ' The motor tag comes from the second character of the command, for example ":2GP#" logs
         ' as M2 and ":GP#" logs as M1.
         If Mid(Cmd, 2, 1) = "2" Then M = "M2" Else M = "M1"
         If SerialPort1.IsOpen Then
             NewRsp = ""
-            ' Rsp is cleared only when the port is open. When not connected, Rsp keeps the
-            ' previous reply, and callers that test Rsp after this call see that old value.
+            ' Rsp is also cleared above, so when not connected callers that test Rsp after this
+            ' call see an empty reply.
             Rsp = ""
             SerialPort1.Write(Cmd)
             If ShowCommandsSent.Checked Then TextBox1.SelectedText = M & "--> " & Cmd & vbCrLf
@@ -479,7 +483,8 @@ Err:
     End Sub
 
     Private Sub ComboBoxInc1_TextChanged(sender As System.Object, e As System.EventArgs) Handles ComboBoxInc1.TextChanged
-        Inc1 = ComboBoxInc1.Text
+        Dim v As Integer
+        If Integer.TryParse(ComboBoxInc1.Text, v) Then Inc1 = v
     End Sub
 
     Private Sub ButtonFocusStop1_Click(sender As System.Object, e As System.EventArgs) Handles ButtonFocusStop1.Click
@@ -635,7 +640,8 @@ Err:
     End Sub
 
     Private Sub ComboBoxInc2_TextChanged(sender As System.Object, e As System.EventArgs) Handles ComboBoxInc2.TextChanged
-        Inc2 = ComboBoxInc2.Text
+        Dim v As Integer
+        If Integer.TryParse(ComboBoxInc2.Text, v) Then Inc2 = v
     End Sub
 
     Private Sub ButtonFocusStop2_Click(sender As System.Object, e As System.EventArgs) Handles ButtonFocusStop2.Click
