@@ -8,7 +8,7 @@ Public Class Form_GOS
 
     Private Sub Form_GOS_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         ' Loading runs the same path as the Refresh button, so the window opens already filled.
-        ButtonRefresh.PerformClick()
+        ButtonRefresh_Click(ButtonRefresh, EventArgs.Empty)
     End Sub
 
     Private Sub ButtonRefresh_Click(sender As System.Object, e As System.EventArgs) Handles ButtonRefresh.Click
@@ -263,6 +263,9 @@ Public Class Form_GOS
             ' The rate table index is shown only as its raw character and is not decoded.
             TextBoxN2.Text = "index"
         Else
+            TextBoxL.Text = ""
+            TextBoxM.Text = ""
+            TextBoxN.Text = ""
             TextBoxL2.Text = ""
             TextBoxM2.Text = ""
             TextBoxN2.Text = ""
