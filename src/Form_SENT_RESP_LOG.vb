@@ -130,8 +130,8 @@ Public Class Form_SENT_RESP_LOG
         Clipboard.Clear()
 
         If ShowOnlyErrors.Checked = False Then
-            Clipboard.SetText(RichTextBox1.Text)
-        Else
+            If RichTextBox1.Text.Length > 0 Then Clipboard.SetText(RichTextBox1.Text)
+        ElseIf RichTextBox2.Text.Length > 0 Then
             Clipboard.SetText(RichTextBox2.Text)
         End If
 
