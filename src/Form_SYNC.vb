@@ -25,11 +25,6 @@ Public Class Form_SYNC
     Private Sub Form_SYNC_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' Load the last saved form positon. Must add: the code in Form1 closing and declare  
-        ' Make sure that form SYNC appears
-        If Me.Location.X < 0 Or Me.Location.Y < 0 Then
-            Me.Location = New System.Drawing.Point(0, 0)
-        End If
-
         ' Move the form near Form1, or to where it was last time
         If Form1.PosTopReCal = Nothing Then
             Me.Top = Form1.Top + 80 ' so the big goto form can be seen
@@ -37,6 +32,11 @@ Public Class Form_SYNC
         Else
             Me.Top = Form1.PosTopReCal
             Me.Left = Form1.PosLeftReCal
+        End If
+
+        ' Make sure that form SYNC appears
+        If Me.Location.X < 0 Or Me.Location.Y < 0 Then
+            Me.Location = New System.Drawing.Point(0, 0)
         End If
 
         ' Get the form title height
