@@ -6,8 +6,8 @@ Imports System.IO
 ''' </summary>
 Public Class Form_Save_Restore
     ''' <summary>
-    ''' Set only by EditEntry. UpdateCurEntry writes to this index even if the selection has moved
-    ''' since.
+    ''' Set by EditEntry, and cleared or shifted when entries are removed. UpdateCurEntry writes to
+    ''' this index even if the selection has moved since.
     ''' </summary>
     Dim Cur As Integer         ' Index of save/restore entry to update
     Dim Good As Boolean = True 'True if entry passes validation check
@@ -79,7 +79,7 @@ Public Class Form_Save_Restore
     End Sub
 
     Private Sub CopyToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CopyToolStripMenuItem.Click
-        Clipboard.SetText(CStr(ListBoxSR.SelectedItem))
+        If CStr(ListBoxSR.SelectedItem) <> "" Then Clipboard.SetText(CStr(ListBoxSR.SelectedItem))
     End Sub
 
     Private Sub AddToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AddToolStripMenuItem.Click
@@ -103,6 +103,7 @@ Public Class Form_Save_Restore
             ' the current entries in place and shows the error in the status line.
             Using RestoreList As New StreamReader(Listfile, System.Text.Encoding.Default)
                 ListBoxSR.Items.Clear() ' Empty existing list box
+                Cur = -1
                 Do While Not RestoreList.EndOfStream 'Add entries from file to list box
                     ' Lines are added as read, without format checks. A line off the column layout
                     ' gives wrong fields in Edit and Goto.
@@ -147,7 +148,7 @@ Public Class Form_Save_Restore
         ' Checks the text boxes, not the list. Nothing is written unless RA, DEC and name all
         ' pass.
         ValidateEntry()
-        If Good Then
+        If Good AndAlso Cur >= 0 AndAlso Cur < ListBoxSR.Items.Count Then
             ListBoxSR.Items(Cur) = TextBoxRA.Text + " " + TextBoxDEC.Text + " " + Me.TextBoxName.Text
             LabelStatus.Text = "Selected entry updated"
         End If
@@ -177,7 +178,7 @@ Public Class Form_Save_Restore
                     JDadjust.RaIn = NewRA
                     JDadjust.DecIn = NewDEC
                     JDadjust.RaDecJ2000() ' Convert J2000 to Jd coordinates
-                    NewEntry = JDadjust.NewRA + " " + JDadjust.NewDEC + " " + Me.TextBoxName.Text + " J" + CStr(JDadjust.Yr)
+                    NewEntry = JDadjust.NewRA + " " + JDadjust.NewDEC + " " + MtName + " J" + CStr(JDadjust.Yr)
                 Else
                     NewEntry = NewRA + " " + NewDEC + " " + MtName
                 End If
@@ -243,11 +244,14 @@ Public Class Form_Save_Restore
         Dim TmpCnt As Integer
         If All Then
             ListBoxSR.Items.Clear()
+            Cur = -1
         Else
             ' Find the selected entry number and remove it
             For TmpCnt = 0 To ListBoxSR.Items.Count - 1
                 If ListBoxSR.SelectedIndex = TmpCnt Then
                     ListBoxSR.Items.RemoveAt(TmpCnt)
+                    If TmpCnt = Cur Then Cur = -1
+                    If TmpCnt < Cur Then Cur -= 1
                     LabelStatus.Text = "Entry " + CStr(TmpCnt + 1) + " removed"
                 End If
             Next
@@ -393,12 +397,12 @@ Public Class Form_Save_Restore
             ' + and - wrap around at the ends of the list.
             Case "+" '+ = next
                 If lindx = high Then
-                    ListBoxSR.SelectedIndex = 0
+                    ListBoxSR.SelectedIndex = Math.Min(0, high)
                 Else
                     ListBoxSR.SelectedIndex = lindx + 1
                 End If
             Case "-" '- = back
-                If lindx = 0 Then
+                If lindx <= 0 Then
                     ListBoxSR.SelectedIndex = high
                 Else
                     ListBoxSR.SelectedIndex = lindx - 1
@@ -469,7 +473,7 @@ Public Class Form_Save_Restore
             Case Keys.N, Keys.M, Keys.OemPeriod, Keys.Oemcomma
                 Form1.AP_Command("S")
                 LabelStatus.Text = "Moving South"
-            Case Keys.K, Keys.L, Keys.OemSemicolon, Keys.OemSemicolon
+            Case Keys.K, Keys.L, Keys.OemSemicolon, Keys.OemQuotes
                 Form1.AP_Command("E")
                 LabelStatus.Text = "Moving East"
             Case Keys.G, Keys.H, Keys.J

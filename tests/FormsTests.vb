@@ -157,6 +157,16 @@ Public Class FormsTests
         Assert.True(WaitFor(Function() Not Mount.Slewing))
         Assert.InRange(Mount.Ra, ra - 0.00003, ra + 0.00003)
         Assert.Equal(34, Mount.Dec, 3)
+        ' Added with the J2000 box ticked and no name: the default name, then the year.
+        Run(Sub()
+                Dim f = Forms.Form_Save_Restore
+                Dim list = Ctl(Of ListBox)(f, "ListBoxSR")
+                Ctl(Of CheckBox)(f, "CheckBoxJD").Checked = True
+                Ctl(Of TextBox)(f, "TextBoxName").Text = ""
+                Ctl(Of ToolStripMenuItem)(f, "AddUsingMountsCurrentRADECToolStripMenuItem").PerformClick()
+                Ctl(Of CheckBox)(f, "CheckBoxJD").Checked = False
+                Assert.EndsWith(" Pos " & list.Items.Count & " J" & Now.Year, CStr(list.Items(list.Items.Count - 1)))
+            End Sub)
     End Sub
 
 #End Region
