@@ -208,9 +208,15 @@ Partial Public Class Form_Dome
                 If GetScopePos.RespGood Then
                     If DomeMovingAGF Then                ' stop command has been sent
                         TimeOfMove = TimeEnd - TimeStart
+                        If TimeOfMove < 0 Then TimeOfMove += 86400
                         ' The box holds hundredths of a degree per second. For example, "150" over
                         ' 10 s gives 1.5 × 10 = 15.00°.
-                        DegOfMove = MaskedTextBoxDegSec.Text / 100 * TimeOfMove
+                        Dim DegSec As Double
+                        If Not Double.TryParse(MaskedTextBoxDegSec.Text, DegSec) Then
+                            UpdateStatusLine("Degrees per second not valid: " + MaskedTextBoxDegSec.Text, Color.DarkRed)
+                            Exit Sub
+                        End If
+                        DegOfMove = DegSec / 100 * TimeOfMove
                         UpdateStatusLine("Move stopped after " & Format(DegOfMove, "0.00") & "° for " & Format(TimeOfMove, "0.00") & " seconds", Color.Black)
                         If DomeDirectionAGF = 1 Then
                             ' DomeDirectionAGF is +1 for clockwise and -1 for counterclockwise. It
@@ -290,12 +296,14 @@ Partial Public Class Form_Dome
                     UpdateStatusLine("'" & DomeResponse & "' from GOAZ ", Color.DarkRed)
                 End If
             Case 1
-                Dim AGFdomeSpeed As Single = MaskedTextBoxDegSec.Text / 100         ' deg/ sec
+                Dim AGFdomeSpeed As Single
+                If Single.TryParse(MaskedTextBoxDegSec.Text, AGFdomeSpeed) Then AGFdomeSpeed /= 100         ' deg/ sec
                 ' The AGF path works from the last polled position, not from a fresh reading.
                 Dim CurrentPos As Integer = TrackBarDomePos.Value      'Get he current dome position
                 Dim MovePos As Integer
                 MovePos = TrackBarDome.Value - CurrentPos                       ' Set the new dome position hook
-                ' Also prevents a division by zero when the move time is worked out below.
+                ' Also prevents a division by zero when the move time is worked out below. A box
+                ' that does not parse counts as zero.
                 If AGFdomeSpeed <= 0 Then
                     UpdateStatusLine("Move Deg. / sec. must be > 0.00", Color.DarkRed)
                     Exit Sub
