@@ -444,6 +444,7 @@ Public Class Form_FocusASCOM2
     Private Sub ButtonFocusSet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonFocusSet.Click
         ' The masked text is compared numerically with MaxStep, and a larger typed value is
         ' replaced by MaxStep before the move. The mask allows at most 99999.
+        If Not IsNumeric(TextBoxPos.Text) Then Exit Sub
         If TextBoxPos.Text > MaxStep Then TextBoxPos.Text = Format(MaxStep, "00000")
         FocusPos = CInt(TextBoxPos.Text)
 
@@ -452,6 +453,7 @@ Public Class Form_FocusASCOM2
         TimerIsMoving.Enabled = True
     End Sub
     Private Sub ButtonFocusSet2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonFocusSet2.Click
+        If Not IsNumeric(TextBoxPos2.Text) Then Exit Sub
         If TextBoxPos2.Text > MaxStep2 Then TextBoxPos2.Text = Format(MaxStep2, "00000")
         FocusPos2 = CInt(TextBoxPos2.Text)
 
@@ -578,6 +580,7 @@ Public Class Form_FocusASCOM2
     Private Sub KeyControl_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles KeyControl.KeyUp
         Dim KeyCode As String = ""
         KeyCode = CInt(e.KeyCode)
+        If KeyCode = "18" Then IgnoreKey = False
 
         If (Not IgnoreKey) Then
 
