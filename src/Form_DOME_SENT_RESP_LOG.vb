@@ -87,8 +87,8 @@ Public Class Form_DOME_SENT_RESP_LOG
     Private Sub CopyToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyToolStripMenuItem.Click
         Clipboard.Clear()
         If Not ShowOnlyErrors.Checked Then
-            Clipboard.SetText(RichTextBox1.Text)
-        Else
+            If RichTextBox1.Text.Length > 0 Then Clipboard.SetText(RichTextBox1.Text)
+        ElseIf RichTextBox2.Text.Length > 0 Then
             Clipboard.SetText(RichTextBox2.Text)
         End If
     End Sub
