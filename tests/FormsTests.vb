@@ -1,4 +1,4 @@
-' The smaller windows (issue 4) opened from their places in the program and doing their jobs
+' The smaller windows opened from their places in the program and doing their jobs
 ' against the stand-in mount: Form_RA_DEC (also under Save / Restore, Goto #1/#2 keys, Form_SEARCH
 ' and Form_Save_Restore), Form_Monitor, Form_TrackingRate, Form_Msg, Form_COM_PORTS, the two key
 ' help windows and the splash screen.
