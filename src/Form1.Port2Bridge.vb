@@ -163,13 +163,7 @@ Partial Public Class Form1
                                 ' One :GR reads both RA and DEC from the mount and converts them
                                 ' together. The converted DEC is cached for the :GD that follows.
                                 Case ":GR"
-                                    SendReceiveAP(":GR#", QStatus, True, RespCode)
-                                    AP_RSP2_RA = Rsp
-                                    JDadjust.RaIn = Rsp
-                                    SendReceiveAP(":GD#", QStatus, True, RespCode)
-                                    AP_RSP2_DEC = Rsp
-                                    JDadjust.DecIn = Rsp
-                                    JDadjust.RaDecToJ2000()
+                                    GetRaDecJ2000(QStatus, RespCode)
                                     AP_RSP2_RA = JDadjust.NewRA + "#"
                                     SerialPort2.Write(AP_RSP2_RA)
                                     LogScope("Sent2 J2000 > ", Color.DarkMagenta, CType(AP_RSP2_RA, String))
@@ -177,20 +171,11 @@ Partial Public Class Form1
                                 Case ":GD"
                                     ' A :GD that does not follow a :GR reads RA and DEC from the
                                     ' mount and converts them first.
-                                    If Not J2000IgnoreDEC Then
-                                        SendReceiveAP(":GR#", QStatus, True, RespCode)
-                                        JDadjust.RaIn = Rsp
-                                        SendReceiveAP(":GD#", QStatus, True, RespCode)
-                                        JDadjust.DecIn = Rsp
-                                        JDadjust.RaDecToJ2000()
-                                        J2000IgnoreDEC = True
-                                    End If
-                                    If J2000IgnoreDEC Then
-                                        AP_RSP2_DEC = JDadjust.NewDEC + "#"
-                                        SerialPort2.Write(AP_RSP2_DEC)
-                                        LogScope("Sent2 J2000 > ", Color.DarkMagenta, CType(AP_RSP2_DEC, String))
-                                        J2000IgnoreDEC = False
-                                    End If
+                                    If Not J2000IgnoreDEC Then GetRaDecJ2000(QStatus, RespCode)
+                                    AP_RSP2_DEC = JDadjust.NewDEC + "#"
+                                    SerialPort2.Write(AP_RSP2_DEC)
+                                    LogScope("Sent2 J2000 > ", Color.DarkMagenta, CType(AP_RSP2_DEC, String))
+                                    J2000IgnoreDEC = False
                             End Select
                         End If
                     End If
@@ -201,6 +186,17 @@ Partial Public Class Form1
             InData2 = ExtraCMD
             InBuf2Len = ExtraCMD.Length
         End If
+    End Sub
+
+    ''' <summary>
+    ''' Reads RA and DEC from the mount and converts them to J2000 in JDadjust (NewRA, NewDEC).
+    ''' </summary>
+    Private Sub GetRaDecJ2000(QStatus As String, RespCode As Integer)
+        SendReceiveAP(":GR#", QStatus, True, RespCode)
+        JDadjust.RaIn = Rsp
+        SendReceiveAP(":GD#", QStatus, True, RespCode)
+        JDadjust.DecIn = Rsp
+        JDadjust.RaDecToJ2000()
     End Sub
 
     ''' <summary>
