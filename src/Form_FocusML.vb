@@ -220,15 +220,14 @@ Err:
         Dim NewRsp As String
 
         NewRsp = ""
+        ' Rsp is cleared even when the port is closed, so callers that test Rsp after this call
+        ' never see an older reply.
         Rsp = ""
         ' The motor tag comes from the second character of the command, for example ":2GP#" logs
         ' as M2 and ":GP#" logs as M1.
         If Mid(Cmd, 2, 1) = "2" Then M = "M2" Else M = "M1"
         If SerialPort1.IsOpen Then
             NewRsp = ""
-            ' Rsp is also cleared above, so when not connected callers that test Rsp after this
-            ' call see an empty reply.
-            Rsp = ""
             SerialPort1.Write(Cmd)
             If ShowCommandsSent.Checked Then TextBox1.SelectedText = M & "--> " & Cmd & vbCrLf
             ' Ticks count 100 ns units, so dividing by 10^7 and truncating gives whole seconds,
