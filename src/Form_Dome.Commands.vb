@@ -212,10 +212,7 @@ Partial Public Class Form_Dome
                         ' The box holds hundredths of a degree per second. For example, "150" over
                         ' 10 s gives 1.5 × 10 = 15.00°.
                         Dim DegSec As Double
-                        If Not Double.TryParse(MaskedTextBoxDegSec.Text, DegSec) Then
-                            UpdateStatusLine("Degrees per second not valid: " + MaskedTextBoxDegSec.Text, Color.DarkRed)
-                            Exit Sub
-                        End If
+                        If Not ReadDegSec(DegSec) Then Exit Sub
                         DegOfMove = DegSec / 100 * TimeOfMove
                         UpdateStatusLine("Move stopped after " & Format(DegOfMove, "0.00") & "° for " & Format(TimeOfMove, "0.00") & " seconds", Color.Black)
                         If DomeDirectionAGF = 1 Then

@@ -151,10 +151,7 @@ Partial Public Class Form_Dome
                     ' The box value is divided by 100 to get degrees per second. For "250" held
                     ' for 2.0 s: 2.5 * 2.0 = 5.00°.
                     Dim DegSec As Double
-                    If Not Double.TryParse(MaskedTextBoxDegSec.Text, DegSec) Then
-                        UpdateStatusLine("Degrees per second not valid: " + MaskedTextBoxDegSec.Text, Color.DarkRed)
-                        Exit Sub
-                    End If
+                    If Not ReadDegSec(DegSec) Then Exit Sub
                     DegOfMove = DegSec / 100 * TimeOfMove
                     If GetScopePos.RespGood Then
                         UpdateStatusLine("Move stopped " + Format(DegOfMove, "0.00") + "° CCW for " + Format(TimeOfMove, "0.000") + " seconds", Color.Black)
@@ -208,10 +205,7 @@ Partial Public Class Form_Dome
                     TimeOfMove = TimeEnd - TimeStart
                     If TimeOfMove < 0 Then TimeOfMove += 86400
                     Dim DegSec As Double
-                    If Not Double.TryParse(MaskedTextBoxDegSec.Text, DegSec) Then
-                        UpdateStatusLine("Degrees per second not valid: " + MaskedTextBoxDegSec.Text, Color.DarkRed)
-                        Exit Sub
-                    End If
+                    If Not ReadDegSec(DegSec) Then Exit Sub
                     DegOfMove = DegSec / 100 * TimeOfMove
                     If GetScopePos.RespGood Then
                         UpdateStatusLine("Move stopped " + Format(DegOfMove, "0.00") + "° CW for " + Format(TimeOfMove, "0.000") + " seconds", Color.Black)
@@ -220,6 +214,16 @@ Partial Public Class Form_Dome
             End Select
         End If
     End Sub
+
+    ''' <summary>
+    ''' Reads the degrees-per-second box. Text that does not parse is reported on the status line
+    ''' and gives False.
+    ''' </summary>
+    Private Function ReadDegSec(ByRef DegSec As Double) As Boolean
+        If Double.TryParse(MaskedTextBoxDegSec.Text, DegSec) Then Return True
+        UpdateStatusLine("Degrees per second not valid: " + MaskedTextBoxDegSec.Text, Color.DarkRed)
+        Return False
+    End Function
 
     Private Sub UpdateDomePicAGF(ByVal NewDomePos As Single)
 
