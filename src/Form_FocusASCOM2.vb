@@ -300,9 +300,11 @@ Public Class Form_FocusASCOM2
 
 #Region "FocusButtons"
     Private Sub ButtonProp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonProp.Click
+        driver = New ASCOM.DriverAccess.Focuser(DriverID) ' the chosen driver; Setup is enabled only while disconnected
         driver.SetupDialog()
     End Sub
     Private Sub ButtonProp2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonProp2.Click
+        driver2 = New ASCOM.DriverAccess.Focuser(DriverID2)
         driver2.SetupDialog()
     End Sub
     Private Sub ButtonFocusPos_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonFocusPos.Click
@@ -514,11 +516,11 @@ Public Class Form_FocusASCOM2
                     Case Else
                         IgnoreKey = False
                         ' Keys act on the focuser of the selected tab. Every non-Alt key first
-                        ' halts that focuser and re-reads its position, so a following In/Out step
-                        ' starts from where the focuser really stopped.
+                        ' halts that focuser, if connected, and re-reads its position, so a
+                        ' following In/Out step starts from where the focuser really stopped.
                         Select Case TabControl1.SelectedIndex
                             Case 0
-                                driver.Halt()      ' stop focus
+                                If IsConnected Then driver.Halt()      ' stop focus
                                 ButtonFocusPos.PerformClick()  ' get position
                                 Select Case KeyCode
                                     Case "33", "219", "102"
@@ -535,7 +537,7 @@ Public Class Form_FocusASCOM2
                                         ButtonStepDec.PerformClick()
                                 End Select
                             Case 1
-                                driver2.Halt()      ' stop focus
+                                If IsConnected2 Then driver2.Halt()      ' stop focus
                                 ButtonFocusPos2.PerformClick()  ' get position
                                 Select Case KeyCode
                                     Case "33", "219", "102"

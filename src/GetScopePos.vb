@@ -258,8 +258,9 @@ Module GetScopePos
                 End Select
 
             Catch ex As Exception
-                ' Any driver or parse error ends the call here. Nothing is logged as sent, and
-                ' Form1.Rsp is not updated.
+                ' Any driver or parse error ends the call here. Nothing is logged as sent,
+                ' Form1.Rsp is not updated, and RespGood is cleared as on a timeout.
+                RespGood = False
                 Form1.LogScope("ASCOM > ", Color.DarkRed, ex.Message)
                 Form1.UpdateStatusLine("ASCOM communications - ERROR, see log", Color.DarkRed)
                 Exit Sub
@@ -412,8 +413,9 @@ Module GetScopePos
 
     Public Sub GetScopeRaDec() 'defaults serial / part of timer when temp tracking and main dome
         If Form1.SerialPort1.IsOpen Or Form1.SocketIsOpen Or Form1.IsConnected Then
-            ' Set once for the whole series. A timeout stops the remaining steps, and later fields
-            ' keep their previous values. RA and Dec are blanked before they are read.
+            ' Set once for the whole series. A timeout or an ASCOM error stops the remaining steps,
+            ' and later fields keep their previous values. RA and Dec are blanked before they are
+            ' read.
             RespGood = True
 
             Form1.AP_RA = ""
@@ -433,7 +435,7 @@ Module GetScopePos
 
             SendReceiveAP(":pS#", "Side of mount", True, 0)
             If Not RespGood Then Exit Sub
-            Form1.TelescopeSide = Mid(Resp, 1, Resp.Length - 1)
+            Form1.TelescopeSide = Resp.Replace("#", "") ' an unknown side (ASCOM) is empty
 
         End If
 

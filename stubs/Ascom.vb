@@ -153,8 +153,15 @@ Namespace ASCOM.DriverAccess
             End Set
         End Property
 
+        ''' <summary>Set by a test: the driver reports pierUnknown, as for a mount with no pier side.</summary>
+        Public Shared SideUnknown As Boolean
+        ''' <summary>Set by a test: reading the side throws, as in a driver that does not implement it.</summary>
+        Public Shared SideNotImplemented As Boolean
+
         Public ReadOnly Property SideOfPier As ASCOM.DeviceInterface.PierSide
             Get
+                If SideNotImplemented Then Throw New NotImplementedException("SideOfPier")
+                If SideUnknown Then Return ASCOM.DeviceInterface.PierSide.pierUnknown
                 Return If(M.PierWest, ASCOM.DeviceInterface.PierSide.pierWest, ASCOM.DeviceInterface.PierSide.pierEast)
             End Get
         End Property
@@ -286,6 +293,7 @@ Namespace ASCOM.DriverAccess
         End Property
 
         Public Sub Halt()
+            If Not Connected Then Throw New InvalidOperationException("Not connected")
             Mo.Update()
             Mo.Target = Mo.Pos
         End Sub

@@ -245,6 +245,14 @@ Public Class AscomTests
                 Ctl(Of Button)(w, "buttonChoose").PerformClick()
                 Assert.Equal("ASCOM.Simulator.Focuser", Ctl(Of Label)(w, "labelDriverId").Text)
                 Assert.True(Ctl(Of Button)(w, "ButtonProp").Enabled)
+                ' Setup opens the chosen driver's dialog; it is modal, so the click is posted.
+                w.BeginInvoke(Sub() Ctl(Of Button)(w, "ButtonProp").PerformClick())
+            End Sub)
+        Dim setupBox = Function() Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(o) o.Modal AndAlso o.Text = "Simulated absolute focuser (stand-in)")
+        Assert.True(WaitFor(Function() setupBox() IsNot Nothing, 5), "Setup showed no driver dialog")
+        Run(Sub() setupBox().Close())
+        Run(Sub()
+                Dim w = PrinoLia.My.MyProject.Forms.Form_FocusASCOM2
                 Ctl(Of Button)(w, "buttonConnect").PerformClick()
                 Assert.Equal("Disconnect", Ctl(Of Button)(w, "buttonConnect").Text)
                 Assert.False(Ctl(Of Button)(w, "ButtonProp").Enabled)
@@ -332,11 +340,44 @@ Public Class AscomTests
                 Ctl(Of Button)(w, "ButtonFocusSet2").PerformClick()
                 Assert.Equal("Moving to 50000", w.LabelMoving2.Text)
                 Ctl(Of Button)(w, "ButtonFocusStop2").PerformClick()
+                ' A key on the first tab, whose focuser is not connected, halts nothing there.
+                w.TabControl1.SelectedIndex = 0
+                Key(w.KeyControl, Keys.PageUp, True)
+                Key(w.KeyControl, Keys.PageUp, False)
+                w.TabControl1.SelectedIndex = 1
                 Ctl(Of Button)(w, "buttonConnect2").PerformClick()
                 Assert.Equal("Connect", Ctl(Of Button)(w, "buttonConnect2").Text)
                 w.TabControl1.SelectedIndex = 0
                 w.ButtonClose.PerformClick()
             End Sub)
+    End Sub
+
+    ''' <summary>A driver that reports no pier side, or has no such property, still gives the
+    ''' position (Search's Save reads RA, Dec, sidereal time and side).</summary>
+    <Fact>
+    Public Sub PositionIsReadWithAnUnknownOrMissingPierSide()
+        ConnectAscom()
+        Dim save = Sub()
+                       Run(Sub()
+                               Dim w = PrinoLia.My.MyProject.Forms.Form_SEARCH
+                               App.Form1.TelescopeSide = "West"
+                               w.Show()
+                               Ctl(Of Button)(w, "ButtonSave").PerformClick()
+                               Assert.Equal("Position saved", Ctl(Of ToolStripStatusLabel)(w, "ToolStripStatusLabel1").Text)
+                           End Sub)
+                   End Sub
+        Try
+            Global.ASCOM.DriverAccess.Telescope.SideUnknown = True
+            save()
+            Assert.Equal("", Run(Function() App.Form1.TelescopeSide))
+            Global.ASCOM.DriverAccess.Telescope.SideUnknown = False
+            Global.ASCOM.DriverAccess.Telescope.SideNotImplemented = True
+            save()
+            Assert.Equal("West", Run(Function() App.Form1.TelescopeSide))
+        Finally
+            Global.ASCOM.DriverAccess.Telescope.SideUnknown = False
+            Global.ASCOM.DriverAccess.Telescope.SideNotImplemented = False
+        End Try
     End Sub
 
     Private Shared Function Focuser1Stopped(position As Integer) As Boolean
