@@ -363,7 +363,8 @@ Partial Public Class Form1
 
         My.Settings.FocusASCOMmotor = Form_FocusASCOM2.TabControl1.SelectedIndex
 
-        My.Settings.AGFbias = CInt(Form_Dome.TextBoxDomeWheelBias.Text)
+        ' A bias box that holds no number keeps the saved bias, so the Save below still runs.
+        If IsNumeric(Form_Dome.TextBoxDomeWheelBias.Text) Then My.Settings.AGFbias = CInt(Form_Dome.TextBoxDomeWheelBias.Text)
         My.Settings.AGFemulator = Form_Dome.AGFdomeEmulatorMode.Checked
 
         My.Settings.LogsFolder = LogsFolder

@@ -96,6 +96,7 @@ Public Class SettingsTests
         Dim logs = "logs"
         Dim started = App.Form1
         Dim folder = IO.Directory.CreateDirectory(IO.Path.Combine(Environment.CurrentDirectory, logs)).FullName
+        Dim bias = PrinoLia.My.Settings.AGFbias
         Run(Sub()
                 Dim f = App.Form1
                 Dim p = PrinoLia.My.MyProject.Forms.Form_ControlP
@@ -106,8 +107,11 @@ Public Class SettingsTests
                 p.TextBoxLogsFolder.Text = logs
                 f.LogsFolder = logs
                 PrinoLia.My.MyProject.Forms.Form_SENT_RESP_LOG.CheckBoxSaveExit.Checked = True
+                ' An empty dome wheel bias box keeps the saved bias and stops no other setting.
+                PrinoLia.My.MyProject.Forms.Form_Dome.TextBoxDomeWheelBias.Text = ""
                 p.ButtonSaveSettings.PerformClick()
                 Assert.Equal("Settings saved", p.TextBoxSaveSettings.Text)
+                PrinoLia.My.MyProject.Forms.Form_Dome.TextBoxDomeWheelBias.Text = CStr(bias)
                 PrinoLia.My.MyProject.Forms.Form_SENT_RESP_LOG.CheckBoxSaveExit.Checked = False
                 p.CheckBoxTimedBeep.Checked = False
                 p.CheckBoxPosWinStartup.Checked = False
@@ -116,6 +120,7 @@ Public Class SettingsTests
         Assert.True(PrinoLia.My.Settings.TimedBeep)
         Assert.True(PrinoLia.My.Settings.ShowStatusOnStartup)
         Assert.Equal(logs, PrinoLia.My.Settings.LogsFolder)
+        Assert.Equal(bias, PrinoLia.My.Settings.AGFbias)
         Dim saved = IO.Directory.GetFiles(folder, "WELTEDEX-Mini_Command_Log *.rtf")
         Assert.Single(saved)
         Assert.StartsWith("{\rtf", IO.File.ReadAllText(saved(0)))
