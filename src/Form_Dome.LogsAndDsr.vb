@@ -288,7 +288,7 @@ SkipDSR1:
                         m = ""
                         Talker.SpeakAsync("opening connections")
                         If Form1.SerialPort1.IsOpen = False And Form1.SocketIsOpen = False And Form1.IsConnected = False Then Form1.ButtonConnect.PerformClick()
-                        If SerialPort2.IsOpen = False Then ButtonAGFconnect.PerformClick()
+                        If SerialPort2.IsOpen = False And SocketIsOpen = False Then ButtonAGFconnect.PerformClick()
                         ' On success BreakTypeClose is set True, so the next break closes
                         ' connections again. On failure it is False, so the next break retries
                         ' opening them.
