@@ -169,6 +169,7 @@ Partial Public Class Form1
 
                         Do
                             NumBytesRead = networkStream.Read(MountRec, 0, MountRec.Length)
+                            If NumBytesRead = 0 Then Throw New IO.IOException("Connection closed") ' a closed link ends the wait as a timeout does
                             Resp = Resp & Encoding.ASCII.GetString(MountRec, 0, NumBytesRead)
                         Loop Until Microsoft.VisualBasic.Right(Resp, RespLen) = Response
                         ' Removing the line feeds lets CP4 and non-CP4 replies both be checked
@@ -186,6 +187,7 @@ Partial Public Class Form1
                             LogScope("Sent > ", Color.DarkBlue, CmdDesc)
                             Do
                                 NumBytesRead = networkStream.Read(MountRec, 0, MountRec.Length)
+                                If NumBytesRead = 0 Then Throw New IO.IOException("Connection closed") ' a closed link ends the wait as a timeout does
                                 Resp = Resp & Encoding.ASCII.GetString(MountRec, 0, NumBytesRead)
                             Loop Until Resp.Length = SlewRespLen
                             Resp = Resp.Replace(Chr(10), "") 'For CP4

@@ -240,9 +240,10 @@ Public Class Form_AZ_EL
                     len = 2
                 End If
                 ' Read blocks until data arrives; this loop ends only when the tail matches
-                ' termination or Read throws.
+                ' termination, Read throws or the link closes.
                 Do
                     Form1.NumBytesRead = Form1.networkStream.Read(Form1.MountRec, 0, Form1.MountRec.Length)
+                    If Form1.NumBytesRead = 0 Then Throw New IO.IOException("Connection closed") ' a closed link ends the wait as a timeout does
                     Resp &= System.Text.Encoding.ASCII.GetString(Form1.MountRec, 0, Form1.NumBytesRead)
                 Loop Until Strings.Right(Resp, trim) = termination
                 ' Dropping line feeds lets a CP4ip reply compare equal to "11" like the plain
@@ -259,6 +260,7 @@ Public Class Form_AZ_EL
                     Form1.LogScope("Sent > ", Color.DarkBlue, str_out)
                     Do
                         Form1.NumBytesRead = Form1.networkStream.Read(Form1.MountRec, 0, Form1.MountRec.Length)
+                        If Form1.NumBytesRead = 0 Then Throw New IO.IOException("Connection closed") ' a closed link ends the wait as a timeout does
                         Resp &= System.Text.Encoding.ASCII.GetString(Form1.MountRec, 0, Form1.NumBytesRead)
                     Loop Until Resp.Length = len
                     Resp = Resp.Replace(vbLf, "")

@@ -172,6 +172,7 @@ Public Class Form_Meridian
 
                     Do
                         Form1.NumBytesRead = Form1.networkStream.Read(Form1.MountRec, 0, Form1.MountRec.Length)
+                        If Form1.NumBytesRead = 0 Then Throw New IO.IOException("Connection closed") ' a closed link ends the wait as a timeout does
                         GetScopePos.Resp += Encoding.ASCII.GetString(Form1.MountRec, 0, Form1.NumBytesRead)
                     Loop Until Strings.Right(GetScopePos.Resp, 1) = If(Form1.CP4ip, vbLf, "1")
                     GetScopePos.Resp = GetScopePos.Resp.Replace(vbLf, "") 'CP4ip: "1" LF

@@ -482,7 +482,8 @@ Public Class MountTests
     End Sub
 
     ''' <summary>A mount that hangs up on a command ends each kind of wait (up to "#", a fixed
-    ''' length, Re-Cal's read) as a timeout does, instead of reading nothing for ever.</summary>
+    ''' length, the reads of Re-Cal, Alt/Az goto, park and meridian delay) as a timeout does,
+    ''' instead of reading nothing for ever.</summary>
     <Fact>
     Public Sub AClosedConnectionEndsTheWaitAsATimeout()
         Dim listener As New System.Net.Sockets.TcpListener(System.Net.IPAddress.Parse(net & ".1"), 7790)
@@ -496,7 +497,7 @@ Public Class MountTests
                                                       Do
                                                           n = client.GetStream().Read(buf, 0, buf.Length)
                                                           got &= Text.Encoding.ASCII.GetString(buf, 0, n)
-                                                      Loop Until n = 0 Or {":GR#", ":SC", ":CMR#"}.Any(Function(c) got.Contains(c))
+                                                      Loop Until n = 0 Or {":GR#", ":SC", ":CMR#", ":Sa", ":SM"}.Any(Function(c) got.Contains(c))
                                                       client.Close()
                                                   End Sub)
                                Loop
@@ -525,6 +526,23 @@ Public Class MountTests
                     Forms.Form_SYNC.Show()
                     Forms.Form_SYNC.ButtonReCal.PerformClick()
                     Assert.Equal("No response to (Re-Cal)", Forms.Form_SYNC.ToolStripStatusLabel1.Text)
+                End Sub)
+            reconnect()
+            Run(Sub()
+                    Forms.Form_AZ_EL.Show()
+                    Forms.Form_AZ_EL.ButtonGotoRD.PerformClick()
+                    Assert.Equal("Goto Alt/Az failed", Status)
+                    Forms.Form_AZ_EL.Hide()
+                End Sub)
+            reconnect()
+            Run(Sub() Ctl(Of ToolStripMenuItem)(App.Form1, "Position2ToolStripMenuItem").PerformClick())
+            Assert.Equal("Park Scope failed", Status)
+            reconnect()
+            Run(Sub()
+                    Forms.Form_Meridian.Show()
+                    Forms.Form_Meridian.ButtonSetMD.PerformClick()
+                    Assert.Equal("Set Meridian Offset failed", Status)
+                    Forms.Form_Meridian.Hide()
                 End Sub)
         Finally
             listener.Stop()
